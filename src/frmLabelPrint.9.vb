@@ -2,7 +2,7 @@ Imports CustomListView.CustomListView
 Imports CustomListView.CustomListViewItem
 Imports LabelCreatorLibrary
 Partial Public Class frmLabelPrint
-    Inherits LabelCreatorLibrary.frmChild
+    Inherits frmChild
 
     Private Sub cmbFontSize_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFontSize.TextChanged
         Dim fontsize As Single = Single.NaN
