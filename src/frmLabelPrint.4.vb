@@ -11,7 +11,7 @@ Partial Public Class frmLabelPrint
 #Region "一覧データ設定"
 
     '= 住所録データの設定
-    Private Sub SetData_lsvMemberAll(ByVal record_no As Integer?, Optional ByVal objDataTable As DataTable = Nothing)
+    Private Sub SetData_lsvMemberAll(Optional ByVal record_no As Integer? = Nothing, Optional ByVal objDataTable As DataTable = Nothing)
         '　1行分のデータ
         Dim iCntMemberSelected As Integer = 0
         Dim rowdata(lsvMemberAll.Columns.Count - 1) As String
@@ -164,7 +164,7 @@ Partial Public Class frmLabelPrint
     End Sub
 
     '= 商品印鑑リスト
-    Private Sub SetData_lsvGoodsAll(ByVal record_no As Integer?, Optional ByVal objDataTable As DataTable = Nothing)
+    Private Sub SetData_lsvGoodsAll(Optional ByVal record_no As Integer? = Nothing, Optional ByVal objDataTable As DataTable = Nothing)
         '　1行分のデータ
         Dim rowdata(lsvGoodsAll.Columns.Count - 1) As String
 

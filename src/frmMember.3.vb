@@ -488,28 +488,28 @@ Partial Public Class frmMember
     Private Sub Set_MenuButtonEnabled(ByVal ButtonmMode As mTypeMenuButtonMode, ByVal masterType As mTypeMaster)
 
         Select Case masterType
-            Case frmMember.mTypeMaster.Master
+            Case frmMember.mTypeMaster.TypeAddress
                 Select Case ButtonmMode
                     ' Reset is the only mode that touches the seal buttons; the other modes change
                     ' just the member buttons, and Detail changes nothing.
-                    Case frmMember.mTypeMenuButtonMode.Reset
+                    Case frmMember.mTypeMenuButtonMode.TypeInit
                         btnSave.Enabled = False
                         btnSave_Seal.Enabled = False
                         btnDelete.Enabled = False
                         btnDelete_Seal.Enabled = False
 
-                    Case frmMember.mTypeMenuButtonMode.Save
+                    Case frmMember.mTypeMenuButtonMode.TypeSaveActive
                         btnSave.Enabled = True
-                    Case frmMember.mTypeMenuButtonMode.Delete
+                    Case frmMember.mTypeMenuButtonMode.TypeDeleteActive
                         btnDelete.Enabled = True
                     ' Copy disables Save and CopyDelete disables Delete, the reverse of the Save
                     ' and Delete modes.
-                    Case frmMember.mTypeMenuButtonMode.Copy
+                    Case frmMember.mTypeMenuButtonMode.TypeSaveDisabled
                         btnSave.Enabled = False
-                    Case frmMember.mTypeMenuButtonMode.CopyDelete
+                    Case frmMember.mTypeMenuButtonMode.TypeDeleteDisabled
                         btnDelete.Enabled = False
                 End Select
-            Case frmMember.mTypeMaster.Detail
+            Case frmMember.mTypeMaster.TypeSeal
 
         End Select
     End Sub

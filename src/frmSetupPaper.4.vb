@@ -265,7 +265,7 @@ Partial Public Class frmSetupPaper
             ' first label's width or height.
             Select Case typeVaring
 
-                Case mTypeVariable.leftBorderBig
+                Case mTypeVariable.TypeLeft
                     If firstLine = True Then
                         Dim rect As Rectangle
                         ' The highlight brushes are built from a rectangle as wide as the left
@@ -289,7 +289,7 @@ Partial Public Class frmSetupPaper
                     e.Graphics.FillRectangle(brush, labelRight, 1, pctPreview.Width - 1, pctPreview.Height - 2)
                     e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 3), pctPreview.Width - 2, 1, pctPreview.Width - 2, pctPreview.Height - 1)
 
-                Case mTypeVariable.topBorderBig
+                Case mTypeVariable.TypeTop
                     If firstLine = True Then
                         Dim rect As Rectangle
                         rect = New Rectangle(0, 0, pctPreview.Width, top)
@@ -310,7 +310,7 @@ Partial Public Class frmSetupPaper
                     e.Graphics.FillRectangle(brush, 1, labelBottom - 0, pctPreview.Width - 2, pctPreview.Height - 1)
                     e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 3), 1, pctPreview.Height - 2 - 0, pctPreview.Width - 1, pctPreview.Height - 2 - 0)
 
-                Case mTypeVariable.vetricalBorderSmall
+                Case mTypeVariable.TypeVertical
                     labelTop = top + labelLengthU
 
                     yHelper = labelLengthU
@@ -341,7 +341,7 @@ Partial Public Class frmSetupPaper
                         labelTop = labelTop + (yHelper + verticalSpace)
                     Next
 
-                Case mTypeVariable.horizontalBorderSmall
+                Case mTypeVariable.TypeHorizontal
 
                     labelLeft = left + labelWidthU
                     xHelper = labelWidthU
@@ -369,7 +369,7 @@ Partial Public Class frmSetupPaper
                         labelLeft = labelLeft + (xHelper + horizontalSpace)
                     Next
 
-                Case mTypeVariable.verticalLineBig
+                Case mTypeVariable.TypeWidth
 
                     ' This band sits at the vertical middle of the first label and is a third of
                     ' its height tall; its end ticks mark the label width.
@@ -396,7 +396,7 @@ Partial Public Class frmSetupPaper
                     e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(62, 180, 173)), 4), left + xHelper, CInt(labelTop - yHelper / 4), left + xHelper, CInt(labelTop + yHelper / 4))
 
 
-                Case mTypeVariable.horizontalLineBig
+                Case mTypeVariable.TypeHeight
 
                     ' This band sits at the horizontal middle of the first label and is a third of
                     ' its width wide; its end ticks mark the label height.
