@@ -162,7 +162,7 @@ INSERT INTO t_mail_type (ID, NM) VALUES
     (1, '自宅メールアドレス'), (2, '携帯メールアドレス'), (3, '勤務先メールアドレス'), (4, 'その他');
 
 INSERT INTO t_name_seal_type (ID, NM) VALUES
-    (1, '個人'), (2, '家族'), (3, '学校'), (4, '会社'), (5, 'その他');
+    (1, '個人'), (2, '家族'), (3, '学校'), (4, '会社'), (5, '団体'), (6, 'その他');
 
 -- The A4 sheet of 2 x 6 labels that Utilities' print defaults describe.
 INSERT INTO t_sheet_spec (ID, PRESET, MAKER, TYPE, COUNT_HORIZONTAL, COUNT_VERTICAL, MARGIN_LEFT, MARGIN_TOP,
