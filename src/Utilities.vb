@@ -111,13 +111,17 @@ Public Class Utilities
                 Return bolReturn
             End If
             bitmap = source
-            If formal = gTypeImageFormal.TypePng Then
-                bitmap.Save(path + filename, System.Drawing.Imaging.ImageFormat.Png)
-            ElseIf formal = gTypeImageFormal.TypeGif Then
-                bitmap.Save(path + filename, System.Drawing.Imaging.ImageFormat.Gif)
-            ElseIf formal = gTypeImageFormal.TypeJPEG Then
-                bitmap.Save(path + filename, System.Drawing.Imaging.ImageFormat.Jpeg)
-            End If
+            ' Written through a FileStream: Save with a file name hands the path to native GDI+,
+            ' which under Mono does not see MONO_IOMAP's backslash mapping.
+            Using file As New System.IO.FileStream(path + filename, System.IO.FileMode.Create)
+                If formal = gTypeImageFormal.TypePng Then
+                    bitmap.Save(file, System.Drawing.Imaging.ImageFormat.Png)
+                ElseIf formal = gTypeImageFormal.TypeGif Then
+                    bitmap.Save(file, System.Drawing.Imaging.ImageFormat.Gif)
+                ElseIf formal = gTypeImageFormal.TypeJPEG Then
+                    bitmap.Save(file, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End If
+            End Using
             bitmap.Dispose()
             bolReturn = True
         Catch ex As Exception
