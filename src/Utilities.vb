@@ -430,7 +430,7 @@ Public Class Utilities
         End Try
         Return bolReturn
     End Function
-    Private Shared Function getSettingsInLicenseDB(name As String, Optional defVal As String = Nothing) As String
+    Friend Shared Function getSettingsInLicenseDB(name As String, Optional defVal As String = Nothing) As String
         Dim db As DBManager = Nothing
         Dim dt As DataTable = Nothing
         Dim strReturn As String = defVal
@@ -458,7 +458,7 @@ Public Class Utilities
         End Try
         Return strReturn
     End Function
-    Private Shared Function setSettingsInLicenseDB(name As String, val As String) As Boolean
+    Friend Shared Function setSettingsInLicenseDB(name As String, val As String) As Boolean
         Dim db As DBManager = Nothing
         Dim dt As DataTable = Nothing
         Dim da As OleDb.OleDbDataAdapter = Nothing

@@ -139,6 +139,81 @@ Namespace My
             Utilities.Logging.WriteLine("MyApplication.Check_Startup: finished. start LabelPrint application.")
         End Sub
 
+#Region "Startup Ensure DB File"
+        'make database files from the template if they are missing, and point DBManager at the database.
+        Private Function EnsureDBFileExisting() As Boolean
+            Utilities.Logging.WriteLine("MyApplication.EnsureDBFileExisting: starts...")
+            Dim reti As Boolean = False
+
+            Try
+                ' The licence database is made from the same template (it holds t_settings). An
+                ' existing file is never overwritten. UnzipResource creates LabelPrintInfoPath.
+                For Each dbName As String In {Utilities.cstrDbName, Utilities.cstrLicenseDbName}
+                    If Not File.Exists(Utilities.LabelPrintInfoPath & dbName) Then
+                        Utilities.Logging.WriteLine("MyApplication.EnsureDBFileExisting: create [{0}] from the template.", Utilities.LabelPrintInfoPath & dbName)
+                        If Not Utilities.UnzipResource(Utilities.LabelPrintInfoPath, dbName, My.Resources.MemberForLabel) Then
+                            Exit Try
+                        End If
+                    End If
+                Next
+
+                ' Every DBConnect(Last, Nothing, ...) of the forms opens this file.
+                DBManager.strDBPath = Utilities.LabelPrintDBFilePath
+                reti = True
+            Catch ex As Exception
+                Utilities.Logging.WriteLine("MyApplication.EnsureDBFileExisting: ended. exception: message: [{0}]", ex.Message)
+                Utilities.Logging.WriteLine("MyApplication.EnsureDBFileExisting: ended. exception: trace: [{0}]", ex.StackTrace)
+                Console.WriteLine("MyApplication.Startup: {0}", ex.Message)
+                Console.WriteLine("MyApplication.Startup: {0}", ex.StackTrace)
+            Finally
+                Utilities.Logging.WriteLine("MyApplication.EnsureDBFileExisting: try-finally.")
+            End Try
+
+            Utilities.Logging.WriteLine("MyApplication.EnsureDBFileExisting: ended, ret: [{0}].", reti)
+            Return reti
+        End Function
+#End Region
+
+#Region "Startup Check Trial License"
+        Private Shared strFirstLaunchSettingName As String = "product.license.firstlaunch"
+        Private Const cstrFirstLaunchFormat As String = "yyyy/MM/dd HH:mm:ss"
+
+        'record the first launch in the licence database, and check the trial period from it.
+        Private Function Check_TrialLicense() As Boolean
+            Utilities.Logging.WriteLine("MyApplication.Check_TrialLicense: starts...")
+            Dim reti As Boolean = False
+            Dim name As String = strFirstLaunchSettingName + "." + Utilities.ProductCode
+            Dim strFirstLaunch As String = Nothing
+
+            Try
+                strFirstLaunch = Utilities.getSettingsInLicenseDB(name, "")
+                If strFirstLaunch = "" Then
+                    ' First launch: the trial runs from now. A start whose date cannot be
+                    ' recorded gets no trial.
+                    Utilities.FirstLaunch = True
+                    Utilities.FirstLaunchDateTime = DateTime.Now
+                    If Not Utilities.setSettingsInLicenseDB(name, Utilities.FirstLaunchDateTime.ToString(cstrFirstLaunchFormat, Globalization.CultureInfo.InvariantCulture)) Then
+                        Exit Try
+                    End If
+                Else
+                    ' A value that is not a date throws, and the Catch leaves the trial over.
+                    Utilities.FirstLaunch = False
+                    Utilities.FirstLaunchDateTime = DateTime.ParseExact(strFirstLaunch, cstrFirstLaunchFormat, Globalization.CultureInfo.InvariantCulture)
+                End If
+                Utilities.Logging.WriteLine("MyApplication.Check_TrialLicense: first launch [{0}].", Utilities.FirstLaunchDateTime)
+
+                ' A first launch later than now (clock turned back) leaves no trial either.
+                reti = Utilities.TimeSpanFromFirstLaunch >= TimeSpan.Zero AndAlso Utilities.TimeSpanAvailableTrialLicense > TimeSpan.Zero
+            Catch ex As Exception
+                Utilities.Logging.WriteLine("MyApplication.Check_TrialLicense: ended. exception: message: [{0}]", ex.Message)
+                Utilities.Logging.WriteLine("MyApplication.Check_TrialLicense: ended. exception: trace: [{0}]", ex.StackTrace)
+            End Try
+
+            Utilities.Logging.WriteLine("MyApplication.Check_TrialLicense: ended, ret: [{0}].", reti)
+            Return reti
+        End Function
+#End Region
+
 #Region "Startup Check DB Connection"
         'make database connection and create ACE component if necessary.
         Private Function Check_DB_Connection() As Boolean
