@@ -174,14 +174,12 @@ Namespace Global.CustomListView
             If item IsNot Nothing AndAlso e.Button = MouseButtons.Left Then
                 If SelectWithoutControl AndAlso Control.ModifierKeys = Keys.None Then
                     ' クリック前の選択に対して、クリックした項目だけを切り替える
-                    If mSelection.Contains(item) Then
-                        mSelection.Remove(item)
-                    Else
-                        mSelection.Add(item)
-                    End If
+                    Dim wanted As New List(Of ListViewItem)(mSelection)
+                    If Not wanted.Remove(item) Then wanted.Add(item)
                     For Each i As ListViewItem In Items
-                        i.Selected = mSelection.Contains(i)
+                        i.Selected = wanted.Contains(i)
                     Next
+                    mSelection = wanted
                 Else
                     mSelection = SelectedItems.Cast(Of ListViewItem)().ToList()
                 End If
