@@ -13,8 +13,7 @@ Public Class ControlLibraryTests
 
     <Fact>
     Public Sub NumberOnlyBoxRefusesLettersAndTakesDigitsAndPoint()
-        Using paper As New frmSetupPaper
-            Dim box = paper.txtHorizontalSpace
+        Using box As New ComTextBox.CustomTextBox With {.NumberOnly = True}
             For Each c As Char In "a-ｱ"
                 Dim e As New KeyPressEventArgs(c)
                 Raise(box, "OnKeyPress", e)
@@ -30,8 +29,7 @@ Public Class ControlLibraryTests
 
     <Fact>
     Public Sub BoxThatAllowsNoBlankKeepsItsValueWhenLeftEmpty()
-        Using paper As New frmSetupPaper
-            Dim box = paper.txtHorizontalSpace
+        Using box As New ComTextBox.CustomTextBox With {.AllowBlank = False}
             box.Text = "2.5"
             Raise(box, "OnEnter", EventArgs.Empty)
             box.Text = ""
