@@ -178,7 +178,7 @@ Partial Public Class frmSearch
 
             For Each item As ConditionItem In Settings.gConditions
                 Select Case item.gType
-                    Case CONDITION_TYPE.OptionButton
+                    Case CONDITION_TYPE.RadioButton
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 1 Then
                             ' Here Defaults(0) holds the RadioButton itself, not a value.
                             CType(item.Defaults(0), RadioButton).Checked = True
@@ -191,44 +191,44 @@ Partial Public Class frmSearch
                                 chk.Checked = item.Defaults.Contains(chk)
                             Next
                         End If
-                    Case CONDITION_TYPE.TextBox
+                    Case CONDITION_TYPE.Number_Single
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 1 Then
                             item.Controls(1).Text = item.Defaults(0)
                             ' The default value is written by code, so Modified is cleared to keep
                             ' it from counting as a user edit.
                             CType(item.Controls(1), TextBox).Modified = False
                         End If
-                    Case CONDITION_TYPE.MinMaxTextBox
+                    Case CONDITION_TYPE.Number_Interval
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 2 Then
                             item.Controls(1).Text = item.Defaults(0)
                             item.Controls(2).Text = item.Defaults(1)
                             CType(item.Controls(1), TextBox).Modified = False
                             CType(item.Controls(2), TextBox).Modified = False
                         End If
-                    Case CONDITION_TYPE.DatePickBox
+                    Case CONDITION_TYPE.Date_Single
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 1 Then
                             CType(item.Controls(1), DateTimePicker).Value = item.Defaults(0)
                         End If
-                    Case CONDITION_TYPE.DatePickBoxMinMax
+                    Case CONDITION_TYPE.Date_Interval
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 2 Then
                             CType(item.Controls(1), DateTimePicker).Value = item.Defaults(0)
                             CType(item.Controls(2), DateTimePicker).Value = item.Defaults(1)
                         End If
-                    Case CONDITION_TYPE.CodeText
+                    Case CONDITION_TYPE.Kana_First
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 1 Then
                             ' For combo-type conditions, Defaults(0) is an index into the list,
                             ' not a value.
                             CType(item.Controls(1), CustomComboBox.CustomComboBox).SelectedIndex = item.Defaults(0)
                         End If
-                    Case CONDITION_TYPE.ComboBox
+                    Case CONDITION_TYPE.ComboBox_Single
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 1 Then
                             CType(item.Controls(1), CustomComboBox.CustomComboBox).SelectedIndex = item.Defaults(0)
                         End If
-                    Case CONDITION_TYPE.ComboBoxID
+                    Case CONDITION_TYPE.ComboBox_Multi
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 1 Then
                             CType(item.Controls(1), CustomComboBox.CustomComboBox).SelectedIndex = item.Defaults(0)
                         End If
-                    Case CONDITION_TYPE.ComboTextBox       ' コンボ＋テキスト
+                    Case CONDITION_TYPE.FreeWords       ' コンボ＋テキスト
                         If Not item.Defaults Is Nothing AndAlso item.Defaults.Count >= 1 Then
                             item.Controls(1).Text = item.Defaults(0)
                         End If

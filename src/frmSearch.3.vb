@@ -1,4 +1,3 @@
-Imports LabelPrintType12WithMember.Settings
 Imports LabelPrintType12WithMember.Utilities
 
 Partial Public Class frmSearch
@@ -22,7 +21,7 @@ Partial Public Class frmSearch
             For i As Integer = 0 To gConditions.Count - 1
                 Dim vCondition As ConditionItem = gConditions(i)
                 Select Case vCondition.gType
-                    Case CONDITION_TYPE.CheckBox_Check
+                    Case CONDITION_TYPE.RadioButton
 
                         ' When item 1 is checked, no filter is added. Otherwise only the first
                         ' checked option from index 2 on is used.
@@ -36,7 +35,7 @@ Partial Public Class frmSearch
                             Next
                         End If
 
-                    Case CONDITION_TYPE.CheckBox_List
+                    Case CONDITION_TYPE.CheckBox
                         Dim ctrl As CheckBox = vCondition.Controls.Item(1)
                         If ctrl.Checked = False Then
                             Dim values As New List(Of String)
@@ -51,7 +50,7 @@ Partial Public Class frmSearch
                                 sqlBuf.AppendFormat(" AND {0} in ({1})", vCondition.gRowNames(0), String.Join(",", values))
                             End If
                         End If
-                    Case CONDITION_TYPE.TextBox_Text
+                    Case CONDITION_TYPE.Number_Single
                         Dim ctrl As ComTextBox.CustomTextBox = vCondition.Controls.Item(1)
                         If Not String.IsNullOrWhiteSpace(ctrl.Text) Then
                             Dim value As Double
@@ -65,7 +64,7 @@ Partial Public Class frmSearch
                                 End If
                             End If
                         End If
-                    Case CONDITION_TYPE.TextBox_Range
+                    Case CONDITION_TYPE.Number_Interval
                         Dim ctrl1 As ComTextBox.CustomTextBox = vCondition.Controls.Item(1)
                         Dim ctrl2 As ComTextBox.CustomTextBox = vCondition.Controls.Item(2)
                         ' Both ends must be non-blank and parse as numbers, otherwise no range is
@@ -86,7 +85,7 @@ Partial Public Class frmSearch
                             End If
                         End If
 
-                    Case CONDITION_TYPE.DateTimePicker_From
+                    Case CONDITION_TYPE.Date_Single
                         Dim ctrl As DateTimePicker = vCondition.Controls.Item(1)
                         ' The date is compared as yyyy-MM-dd, so the time part of the picker is
                         ' dropped.
@@ -94,14 +93,14 @@ Partial Public Class frmSearch
                             sqlBuf.AppendFormat(" AND {0}={1}", vCondition.gRowNames(0), getSQLValue(ctrl.Value.ToString("yyyy-MM-dd")))
                         End If
 
-                    Case CONDITION_TYPE.DateTimePicker_Range
+                    Case CONDITION_TYPE.Date_Interval
                         Dim ctrl1 As DateTimePicker = vCondition.Controls.Item(1)
                         Dim ctrl2 As DateTimePicker = vCondition.Controls.Item(2)
                         If Not String.IsNullOrWhiteSpace(ctrl1.Text) AndAlso Not String.IsNullOrWhiteSpace(ctrl2.Text) Then
                             sqlBuf.AppendFormat(" AND {0} between {1} and {2}", vCondition.gRowNames(0), getSQLValue(ctrl1.Value.ToString("yyyy-MM-dd")), getSQLValue(ctrl2.Value.ToString("yyyy-MM-dd")))
                         End If
 
-                    Case CONDITION_TYPE.ComboBox_Select
+                    Case CONDITION_TYPE.ComboBox_Single
                         Dim ctrl As CustomComboBox.CustomComboBox = vCondition.Controls.Item(1)
                         ' Index 0 is the first entry and adds no filter. Any later item filters on
                         ' its Value.
@@ -111,16 +110,16 @@ Partial Public Class frmSearch
                             sqlBuf.AppendFormat(" AND {0} in ({1})", vCondition.gRowNames(0), getSQLValue(nameSet.Value))
                         End If
 
-                    Case CONDITION_TYPE.ComboBox_Select_Number
+                    Case CONDITION_TYPE.ComboBox_Multi
                         Dim ctrl As CustomComboBox.CustomComboBox = vCondition.Controls.Item(1)
                         If ctrl.SelectedIndex >= 1 Then
 
                             Dim nameSet = CType(ctrl.SelectedItem, ValueNameSet)
-                            ' Unlike ComboBox_Select, this compares with "=" instead of "in".
+                            ' Unlike ComboBox_Single, this compares with "=" instead of "in".
                             sqlBuf.AppendFormat(" AND {0}={1}", vCondition.gRowNames(0), getSQLValue(nameSet.Value))
                         End If
 
-                    Case CONDITION_TYPE.ComboBox_SelectKana
+                    Case CONDITION_TYPE.Kana_First
                         Dim ctrl As CustomComboBox.CustomComboBox = vCondition.Controls.Item(1)
                         ' Index 0 is the first, non-filtering entry. The upper check keeps the
                         ' index inside Items.
@@ -155,7 +154,7 @@ Partial Public Class frmSearch
                             End Select
                         End If
 
-                    Case CONDITION_TYPE.TextBox_FreeWord
+                    Case CONDITION_TYPE.FreeWords
                         Dim outBuf As New System.Text.StringBuilder
 
                         Dim ctrl As TextBox = vCondition.Controls.Item(1)

@@ -47,7 +47,7 @@ Partial Public Class frmSearch
                 ' 検索条件に基づくコントロールを生成
                 '-------------------------------------------------------------------------------
                 Select Case cond.gType
-                    Case CONDITION_TYPE.RADIO
+                    Case CONDITION_TYPE.RadioButton
                         Dim rad As New RadioButton
                         rad.TabStop = True
                         rad.Text = "すべて"
@@ -123,7 +123,7 @@ Partial Public Class frmSearch
                             End If
                         End If
 
-                    Case CONDITION_TYPE.CHECK
+                    Case CONDITION_TYPE.CheckBox
                         Dim chk As New CheckBox
                         chk.TabStop = True
                         chk.Text = "すべて"
@@ -204,7 +204,7 @@ Partial Public Class frmSearch
                             End If
                         End If
 
-                    Case CONDITION_TYPE.TEXTBOX
+                    Case CONDITION_TYPE.Number_Single
                         Dim tb As New CustomTextBox
                         ' Defaults(0) starts as "" and is overwritten by the configured default.
                         ' This index assumes Defaults held nothing before this row.
@@ -222,7 +222,7 @@ Partial Public Class frmSearch
                         cond.Controls.Add(tb)
 
 
-                    Case CONDITION_TYPE.FROM_TO
+                    Case CONDITION_TYPE.Number_Interval
                         Dim ftb As New CustomTextBox
                         cond.Defaults.Add("")
                         If cond.gDefaultValues IsNot Nothing AndAlso cond.gDefaultValues.Count >= 1 Then
@@ -259,7 +259,7 @@ Partial Public Class frmSearch
                         pnlSearch.Controls.Add(lbl)
                         cond.Controls.Add(lbl)
 
-                    Case CONDITION_TYPE.DATETIME
+                    Case CONDITION_TYPE.Date_Single
                         Dim dt As New DateTimePicker
                         ' Defaults records the date actually shown. That is today unless a default
                         ' is configured.
@@ -276,7 +276,7 @@ Partial Public Class frmSearch
                         pnlSearch.Controls.Add(dt)
                         cond.Controls.Add(dt)
 
-                    Case CONDITION_TYPE.PERIOD
+                    Case CONDITION_TYPE.Date_Interval
                         Dim fdt As New DateTimePicker
                         ' The lower bound defaults to six months before today, and the upper bound
                         ' to today.
@@ -311,7 +311,7 @@ Partial Public Class frmSearch
                         pnlSearch.Controls.Add(lbl)
                         cond.Controls.Add(lbl)
 
-                    Case CONDITION_TYPE.COMBOBOX
+                    Case CONDITION_TYPE.ComboBox_Single
                         Dim cmb As New CustomComboBox.CustomComboBox
                         cmb.DropDownStyle = ComboBoxStyle.DropDownList
                         cmb.Location = New Point(DATA_LEFT_POS, DATA_TOP_POS + DATA_HEIGHT * i)
@@ -365,7 +365,7 @@ Partial Public Class frmSearch
                         ' the item order staying the same.
                         cond.Defaults.Add(cmb.SelectedIndex)
 
-                    Case CONDITION_TYPE.STATUS
+                    Case CONDITION_TYPE.ComboBox_Multi
                         Dim cmb As New CustomComboBox.CustomComboBox
                         cmb.DropDownStyle = ComboBoxStyle.DropDownList
                         cmb.Location = New Point(DATA_LEFT_POS, DATA_TOP_POS + DATA_HEIGHT * i)
@@ -417,7 +417,7 @@ Partial Public Class frmSearch
                         cond.Defaults.Add(cmb.SelectedIndex)
 
 
-                    Case CONDITION_TYPE.JAPANESE_SYLLABARY
+                    Case CONDITION_TYPE.Kana_First
                         Dim cmb As New CustomComboBox.CustomComboBox
                         cmb.DropDownStyle = ComboBoxStyle.DropDownList
                         cmb.Location = New Point(DATA_LEFT_POS, DATA_TOP_POS + DATA_HEIGHT * i)
@@ -452,7 +452,7 @@ Partial Public Class frmSearch
                         End If
                         cond.Defaults.Add(cmb.SelectedIndex)
 
-                    Case CONDITION_TYPE.STRING
+                    Case CONDITION_TYPE.FreeWords
                         Dim tmpTextBox As New TextBox
                         cond.Defaults.Add("")
                         If cond.gDefaultValues IsNot Nothing AndAlso cond.gDefaultValues.Count >= 1 Then
