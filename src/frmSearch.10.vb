@@ -88,14 +88,27 @@ Partial Public Class frmSearch
         End Get
     End Property
 
+    ''' <summary>
+    ''' setupControls を済ませたか？
+    ''' </summary>
+    Private controlsReady As Boolean
+
 #End Region
 
 #Region "イベント関数"
+    ''' <summary>
+    ''' 表示のたびに呼ばれる。検索条件のコントロールは最初の表示で一度だけ作る
+    ''' </summary>
     Private Sub frmSearch_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        objDBManager = New DBManager
         objDBManager.DBConnect(DBManager.ConType.Last, Nothing, False)
-        setupControls()
+        If Not controlsReady Then
+            setupControls()
+            controlsReady = True
+        End If
         initSearch()
+    End Sub
+    Private Sub frmSearch_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        objDBManager.DBClose()
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click

@@ -16,7 +16,7 @@ Partial Public Class frmSearch
     ''' DBマネージャインスタンス
     ''' </summary>
     ''' <remarks></remarks>
-    Private objDBManager As Object
+    Private objDBManager As Object = New DBManager
 
     ''' <summary>
     ''' 検索されたか？
