@@ -1,0 +1,112 @@
+''' <summary>
+''' The 設定 tab (frmLicense) inside frmMain as the program creates it, on a copy of the template
+''' database and a fresh licence database in the test's AppData. The file dialogs and message
+''' boxes the tab opens are answered by a timer (Mono's dialog forms: the file name box and the
+''' accept button; the message box's text is its private msgbox_text).
+''' </summary>
+Public Class FrmLicenseTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "FrmLicenseTests_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly dbPath As String = Utilities.LabelPrintDBFilePath
+    Private ReadOnly main As frmMain
+    Private ReadOnly license As frmLicense
+
+    Public Sub New()
+        Dim template As Byte() = Global.LabelPrintType12WithMember.My.Resources.MemberForLabel
+        Directory.CreateDirectory(dir)
+        Directory.CreateDirectory(Utilities.LabelPrintInfoPath)
+        File.WriteAllBytes(dbPath, template)
+        File.WriteAllBytes(Utilities.LabelPrintLicenseDBFilePath, template)
+        ' What the start leaves behind on a first launch: the database path and the trial's start.
+        DBManager.strDBPath = dbPath
+        Utilities.FirstLaunchDateTime = DateTime.Now
+        main = New frmMain
+        ' A fresh database has no paper chosen: the label tab warns at the start.
+        Answer(Nothing, Sub() main.Show())
+        license = main.MdiChildren.OfType(Of frmLicense)().Single()
+        main.btnLicense.PerformClick()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.Close()
+        main.Dispose()
+        DBManager.DBCloseAll()
+        DBManager.strDBPath = Nothing
+        File.Delete(dbPath)
+        File.Delete(Utilities.LabelPrintLicenseDBFilePath)
+        Directory.Delete(dir, True)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the click while a timer answers each dialog it opens: a file dialog gets fileName and
+    ''' is accepted, a message box is closed. Returns the messages shown.
+    ''' </summary>
+    Private Function Answer(fileName As String, click As Action) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim answered As New List(Of Form)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not answered.Contains(x)).ToList()
+                                   answered.Add(f)
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       messages.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+                                   Else
+                                       f.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                   End If
+                                   CType(f.AcceptButton, Button).PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            click()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return messages
+    End Function
+
+    <Fact>
+    Public Sub TabShowsTrialDaysOnFreshLicenceDatabase()
+        Assert.Same(license, main.ActiveMdiChild)
+        Assert.Equal("お試し期間は残り 1 日です。", license.lblLicenseState.Text)
+    End Sub
+
+    <Fact>
+    Public Sub WrongKeyIsRefusedWithTheStartsMessage()
+        license.txtLicenseKey.Text = "WRONG-KEY-0000"
+        Dim messages = Answer(Nothing, Sub() license.btnRegister.PerformClick())
+        Assert.Equal({"製品ライセンスが正しく認証されませんでした。入力内容をご確認下さい。"}, messages)
+        Assert.False(Utilities.FullyLicensed)
+        Assert.Equal("", Utilities.FullLicenseKey)
+    End Sub
+
+    <Fact>
+    Public Sub BackupWritesACopyOfTheDatabase()
+        Dim target As String = Path.Combine(dir, "backup.xdb")
+        Dim messages = Answer(target, Sub() license.btnBackUp.PerformClick())
+        Assert.Equal({"バックアップに成功しました"}, messages)
+        Assert.Equal(File.ReadAllBytes(dbPath), File.ReadAllBytes(target))
+    End Sub
+
+    <Fact>
+    Public Sub RestoreWithoutFullLicenceLeavesTheDatabase()
+        ' The chosen file differs from the database by one setting row.
+        Dim source As String = Path.Combine(dir, "other.xdb")
+        File.Copy(dbPath, source)
+        Dim db As New DBManager
+        Assert.True(db.DBConnect(DBManager.ConType.Last, source, True))
+        Assert.Equal(1, db.ExecuteCommand("insert into t_settings (nm, val) values ('frmlicense.test', 'restored')"))
+        db.DBClose()
+
+        Assert.False(Utilities.FullyLicensed)
+        Dim messages = Answer(source, Sub() license.btnRestore.PerformClick())
+        Assert.Equal({"復元に失敗しました"}, messages)
+        Assert.Equal(dbPath, DBManager.strDBPath)
+        Dim dt As DataTable = Nothing
+        Assert.True(db.DBConnect(DBManager.ConType.Last, dbPath, True))
+        Assert.Equal(0, db.SelectData("select * from t_settings where nm='frmlicense.test'", dt))
+        db.DBClose()
+    End Sub
+End Class
