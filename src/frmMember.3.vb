@@ -181,7 +181,7 @@ Partial Public Class frmMember
             If objDataTable Is Nothing Then
                 ' Returns early through Exit Try when the query fails, leaving the list cleared.
                 If objDBM.SelectData("SELECT MEMBER_ID, MEMBER_NM FROM T_MEMBER WHERE OPTION_INT_01=0 AND DELETED_FLG=0 " &
-                                     "ORDER BY MEMBER_NM_KN, MEMBER_NM, MEMBER_ID, UPDATE_TIME DESC", objDataTable) = False Then Exit Try 'データの取得
+                                     "ORDER BY MEMBER_NM_KN, MEMBER_NM, MEMBER_ID, UPDATE_TIME DESC", objDataTable) < 0 Then Exit Try 'データの取得
             End If
 
             ' A nonzero row count converts to True; with no rows the list keeps only its headers.
@@ -266,7 +266,7 @@ Partial Public Class frmMember
             If objDataTable Is Nothing Then
                 ' Returns early through Exit Try when the query fails, leaving the list cleared.
                 If objDBM.SelectData("SELECT NAME_SEAL_ID, NAME_SEAL_NM, NAME_SEAL_KN FROM T_NAME_SEAL WHERE  DELETED_FLG=0 " &
-                                     "ORDER BY NAME_SEAL_NM, NAME_SEAL_KN, NAME_SEAL_ID, UPDATE_TIME DESC", objDataTable) = False Then Exit Try 'データの取得
+                                     "ORDER BY NAME_SEAL_NM, NAME_SEAL_KN, NAME_SEAL_ID, UPDATE_TIME DESC", objDataTable) < 0 Then Exit Try 'データの取得
             End If
 
             If objDataTable.Rows.Count Then
@@ -360,7 +360,7 @@ Partial Public Class frmMember
         mComboBoxValueMail2 = cmbMailType2.SelectedIndex
         mComboBoxValueMail3 = cmbMailType3.SelectedIndex
         mComboBoxValueMail4 = cmbMailType4.SelectedIndex
-        mComboBoxValue_seal = cmbSealType.SelectedIndex
+        mComboBoxValueSeal = cmbSealType.SelectedIndex
     End Sub
 
 

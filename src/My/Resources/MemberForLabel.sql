@@ -117,6 +117,8 @@ CREATE TABLE t_name_seal (
 );
 
 -- Lookup tables: the combo boxes list NM in ID order and store the list index + 1 as the ID.
+-- A cleared member form selects the 9th phone type and the 6th mail type (frmMember.TextBoxClear,
+-- Utilities.AddNewItem's defaults 9 and 6): the blank "no type" entry, stored as 99 (frmMember.Member_Register).
 CREATE TABLE t_name_seal_type (ID INTEGER PRIMARY KEY AUTOINCREMENT, NM TEXT);
 CREATE TABLE t_tel_type (ID INTEGER PRIMARY KEY AUTOINCREMENT, NM TEXT);
 CREATE TABLE t_mail_type (ID INTEGER PRIMARY KEY AUTOINCREMENT, NM TEXT);
@@ -156,10 +158,11 @@ CREATE TABLE t_prefecture (ID INTEGER PRIMARY KEY AUTOINCREMENT, NM TEXT);
 
 INSERT INTO t_tel_type (ID, NM) VALUES
     (1, '自宅電話番号'), (2, '携帯電話番号'), (3, '自宅FAX番号'), (4, '勤務先電話番号'),
-    (5, '勤務先FAX番号'), (6, 'その他');
+    (5, '勤務先FAX番号'), (6, '勤務先携帯電話番号'), (7, '緊急連絡先'), (8, 'その他'), (9, '');
 
 INSERT INTO t_mail_type (ID, NM) VALUES
-    (1, '自宅メールアドレス'), (2, '携帯メールアドレス'), (3, '勤務先メールアドレス'), (4, 'その他');
+    (1, '自宅メールアドレス'), (2, '携帯メールアドレス'), (3, '勤務先メールアドレス'), (4, '勤務先携帯メールアドレス'),
+    (5, 'その他'), (6, '');
 
 INSERT INTO t_name_seal_type (ID, NM) VALUES
     (1, '個人'), (2, '家族'), (3, '学校'), (4, '会社'), (5, '団体'), (6, 'その他');
