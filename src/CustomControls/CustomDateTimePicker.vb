@@ -25,8 +25,9 @@ Namespace Global.CustomDateTimePicker
                 If String.IsNullOrEmpty(value) Then
                     SetBlank(True)
                 Else
-                    MyBase.Text = value
+                    ' The date format comes back first: Mono parses the text with the current format
                     SetBlank(False)
+                    MyBase.Text = value
                 End If
             End Set
         End Property
@@ -40,6 +41,11 @@ Namespace Global.CustomDateTimePicker
         Protected Overrides Sub OnCloseUp(e As EventArgs)
             If mBlank Then SetBlank(False)
             MyBase.OnCloseUp(e)
+        End Sub
+
+        ' Mono raises DropDown but never CloseUp: opening the calendar ends the blank there too
+        Private Sub CustomDateTimePicker_DropDown(sender As Object, e As EventArgs) Handles MyBase.DropDown
+            If mBlank Then SetBlank(False)
         End Sub
 
         Protected Overrides Sub OnValueChanged(e As EventArgs)
