@@ -45,6 +45,7 @@ Namespace Global.CustomListView
 
         Private mSortDescending As Boolean = False
         Private mSelection As New List(Of ListViewItem)
+        Private mPending As List(Of ListViewItem)
 
         ''' <summary>カーソル位置（行番号）</summary>
         Public Property CurrentCursor As Integer = 0
@@ -180,6 +181,7 @@ Namespace Global.CustomListView
                         i.Selected = wanted.Contains(i)
                     Next
                     mSelection = wanted
+                    mPending = wanted
                 Else
                     mSelection = SelectedItems.Cast(Of ListViewItem)().ToList()
                 End If
@@ -187,6 +189,18 @@ Namespace Global.CustomListView
                 CurrentCursor = item.Index
             End If
             MyBase.OnMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            ' Mono の ListView は OnMouseDown の後でクリックした項目だけを選び直すので、切り替えた選択に戻す
+            If mPending IsNot Nothing Then
+                For Each i As ListViewItem In Items
+                    i.Selected = mPending.Contains(i)
+                Next
+                mSelection = mPending
+                mPending = Nothing
+            End If
+            MyBase.OnMouseUp(e)
         End Sub
 
         Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
