@@ -405,15 +405,15 @@ Partial Class frmLabelPrint
 
     End Sub
     Private Sub setupFontSizeComboBox()
-        Dim txtWk As Integer = -1
+        Dim txtWk As Single = -1
         Me.cmbFontSize.Items.Clear()
         Me.cmbFontSize.Items.Add("自動")
         Me.cmbFontSize.Items.AddRange(New Object() {9, 10.5, 12, 15, 18, 21, 24, 27, 30, 36, 45, 60, 80, 100})
 
         Me.cmbFontSize.Text = getSettings(strFontSizeSettingName, Nothing)
-        ' Int32.TryParse accepts only whole numbers, so a saved 10.5 or the "自動" text falls back
-        ' to index 0, the automatic size.
-        If (Int32.TryParse(Me.cmbFontSize.Text, txtWk) AndAlso txtWk >= 0) Then
+        ' A saved size such as 10.5 is kept; the saved automatic size (-1), nothing saved or text
+        ' that is not a number falls back to index 0, the automatic size.
+        If (Single.TryParse(Me.cmbFontSize.Text, txtWk) AndAlso txtWk >= 0) Then
         Else
             Me.cmbFontSize.SelectedIndex = 0
         End If
