@@ -381,6 +381,7 @@ Partial Class frmLabelPrint
 
         Dim ifc As System.Drawing.Text.InstalledFontCollection = New System.Drawing.Text.InstalledFontCollection
         Dim arrT As FontFamily() = ifc.Families
+        Me.cmbFontName.Items.Clear()
         For Each ff As FontFamily In arrT
             ' Only families with both Regular and Bold styles are offered.
             If (ff.IsStyleAvailable(FontStyle.Regular) = False OrElse ff.IsStyleAvailable(FontStyle.Bold) = False) Then Continue For
