@@ -199,10 +199,15 @@ Partial Public Class frmLabelPrint
 #Region " プレビュー "
 
     Private Sub frmMember_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        TextChangeFlg = False
-        fShown = True
+        ' Windows raises Shown once the show has finished, after frmMain's own CheckPaperSelected;
+        ' Mono raises it inside Show, before that call. Waiting for the message loop keeps the
+        ' warning to one, as on Windows.
+        BeginInvoke(New MethodInvoker(Sub()
+                                          TextChangeFlg = False
+                                          fShown = True
 
-        CheckPaperSelected()
+                                          CheckPaperSelected()
+                                      End Sub))
     End Sub
 
     ''' <summary>
