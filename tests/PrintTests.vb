@@ -1,62 +1,18 @@
 Imports System.Drawing.Printing
-Imports System.Reflection
 
 ''' <summary>
 ''' Printing a label sheet (frmLabelPrint.printAddressLabelPage) and the display DPI the sample
-''' label is sized by (Utilities.GetDisplayDPI). The program's database is a copy of the template
-''' under the fresh AppData that tests/run.sh sets.
+''' label is sized by (Utilities.GetDisplayDPI). The screen and its database (a copy of the
+''' template with the A4 12面 sheet and seven members) are made as FrmLabelPrintTests makes them.
 ''' </summary>
 Public Class PrintTests
     Implements IDisposable
 
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-
     Private ReadOnly form As frmLabelPrint
 
     Public Sub New()
-        Directory.CreateDirectory(Utilities.LabelPrintInfoPath)
-        DBManager.strDBPath = Utilities.LabelPrintDBFilePath
-        File.WriteAllBytes(DBManager.strDBPath, Global.LabelPrintType12WithMember.My.Resources.MemberForLabel)
-
-        ' The A4 12面 preset applied as frmSetupPaper's btnApplyLabelSetting does: 2 x 6 labels of
-        ' 86.4 x 42.3 mm from 18.6 mm left and 21.2 mm top.
-        Utilities.PrintCurrentPaper = 1
-        Utilities.PrintHorizontalCount = 2
-        Utilities.PrintVerticalCount = 6
-        Utilities.PrintLeftMargin = 18.6D
-        Utilities.PrintRightMargin = 18.6D
-        Utilities.PrintTopMargin = 21.2D
-        Utilities.PrintBottomMargin = 22D
-        Utilities.PrintHorizontalSpace = 0D
-        Utilities.PrintVerticalSpace = 0D
-
-        Dim db As New DBManager
-        Assert.True(db.DBConnect(DBManager.ConType.Jet, Nothing, True))
-        Dim dt As DataTable = Nothing
-        Dim da As Object = Nothing
-        Assert.True(db.SelectData("SELECT * FROM T_MEMBER", dt, da) >= 0)
-        For i As Integer = 1 To 7
-            Dim dr As DataRow = dt.NewRow
-            dr("MEMBER_TYPE") = True
-            dr("MEMBER_NM") = "宛名" & i
-            dr("MEMBER_NM_KN") = "あてな" & i
-            dr("USE_ADR_SUB") = False
-            dr("POST_CD1_01") = "100"
-            dr("POST_CD1_02") = "000" & i
-            dr("ADR_CITY1") = "東京都千代田区千代田"
-            dr("ADR_NUMBER1") = i & "-1"
-            dr("OPTION_INT_01") = 0
-            dr("DELETED_FLG") = 0
-            dr("REGISTER_TIME") = Date.Now
-            dr("UPDATE_TIME") = Date.Now
-            dt.Rows.Add(dr)
-        Next
-        Assert.True(db.DB_Update(dt, da))
-        db.DBClose()
-
-        form = New frmLabelPrint
-        form.Show()
-        Application.DoEvents()
+        FrmLabelPrintTests.NewDatabase(7)
+        form = FrmLabelPrintTests.Open()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -66,7 +22,7 @@ Public Class PrintTests
     End Sub
 
     Private Sub Invoke(name As String, ParamArray args As Object())
-        GetType(frmLabelPrint).GetMethod(name, Flags).Invoke(form, args)
+        FrmLabelPrintTests.Invoke(form, name, args)
     End Sub
 
     ''' <summary>True when any pixel of the rectangle is darker than light grey.</summary>
@@ -92,7 +48,7 @@ Public Class PrintTests
                 g.Clear(Color.White)
                 Dim bounds As New Rectangle(0, 0, 827, 1169)
                 Dim e As New PrintPageEventArgs(g, bounds, bounds, New PageSettings())
-                GetType(frmLabelPrint).GetField("cntPrintCurrent", Flags).SetValue(form, -1)
+                GetType(frmLabelPrint).GetField("cntPrintCurrent", FrmLabelPrintTests.Flags).SetValue(form, -1)
                 Invoke("printAddressLabelPage", e)
                 Assert.False(e.HasMorePages)
             End Using
