@@ -76,7 +76,7 @@ Partial Public Class frmLabelPrint
 
             ' Trims one character at a time until the name measures at most 200 pixels in the
             ' label's font. The "..." is added only when something was cut.
-            Do While sizeName.Width > 200 OrElse strName.Length <= 0
+            Do While sizeName.Width > 200 AndAlso strName.Length > 0
                 strName = strName.Substring(0, strName.Length - 1)
                 sizeName = grLabel.MeasureString(strName, lblSheetName.Font)
             Loop
