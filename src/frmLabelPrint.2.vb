@@ -199,15 +199,15 @@ Partial Public Class frmLabelPrint
 #Region " プレビュー "
 
     Private Sub frmMember_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' Windows raises Shown once the show has finished, after frmMain's own CheckPaperSelected;
-        ' Mono raises it inside Show, before that call. Waiting for the message loop keeps the
-        ' warning to one, as on Windows.
-        BeginInvoke(New MethodInvoker(Sub()
-                                          TextChangeFlg = False
-                                          fShown = True
+        TextChangeFlg = False
+        fShown = True
 
-                                          CheckPaperSelected()
-                                      End Sub))
+        CheckPaperSelected()
+        ' Windows raises Shown after the show, once frmMain's own CheckPaperSelected has passed;
+        ' Mono raises it inside Show, before that call, so fShown waits for the message loop to
+        ' keep that call from warning a second time.
+        fShown = False
+        BeginInvoke(New MethodInvoker(Sub() fShown = True))
     End Sub
 
     ''' <summary>
