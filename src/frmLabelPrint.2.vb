@@ -76,7 +76,7 @@ Partial Public Class frmLabelPrint
 
             ' Trims one character at a time until the name measures at most 200 pixels in the
             ' label's font. The "..." is added only when something was cut.
-            Do While sizeName.Width > 200 OrElse strName.Length <= 0
+            Do While sizeName.Width > 200 AndAlso strName.Length > 0
                 strName = strName.Substring(0, strName.Length - 1)
                 sizeName = grLabel.MeasureString(strName, lblSheetName.Font)
             Loop
@@ -203,6 +203,11 @@ Partial Public Class frmLabelPrint
         fShown = True
 
         CheckPaperSelected()
+        ' Windows raises Shown after the show, once frmMain's own CheckPaperSelected has passed;
+        ' Mono raises it inside Show, before that call, so fShown waits for the message loop to
+        ' keep that call from warning a second time.
+        fShown = False
+        BeginInvoke(New MethodInvoker(Sub() fShown = True))
     End Sub
 
     ''' <summary>
