@@ -80,6 +80,7 @@ Partial Class frmLicense
         Me.btnRegister.HoverImage = My.Resources.Resources.btnApply_h
         Me.btnRegister.Location = New System.Drawing.Point(590, 123)
         Me.btnRegister.Name = "btnRegister"
+        Me.btnRegister.Text = "登録"
         Me.btnRegister.NormalImage = My.Resources.Resources.btnApply_n
         Me.btnRegister.PressedImage = My.Resources.Resources.btnApply_d
         Me.btnRegister.ShowFocusRect = False
@@ -101,6 +102,7 @@ Partial Class frmLicense
         Me.btnBackUp.HoverImage = My.Resources.Resources.btnBackUp_h
         Me.btnBackUp.Location = New System.Drawing.Point(176, 240)
         Me.btnBackUp.Name = "btnBackUp"
+        Me.btnBackUp.Text = "バックアップ"
         Me.btnBackUp.NormalImage = My.Resources.Resources.btnBackUp_n
         Me.btnBackUp.PressedImage = My.Resources.Resources.btnBackUp_d
         Me.btnBackUp.ShowFocusRect = False
@@ -112,6 +114,7 @@ Partial Class frmLicense
         Me.btnRestore.HoverImage = My.Resources.Resources.btnRestore_h
         Me.btnRestore.Location = New System.Drawing.Point(352, 240)
         Me.btnRestore.Name = "btnRestore"
+        Me.btnRestore.Text = "復元"
         Me.btnRestore.NormalImage = My.Resources.Resources.btnRestore_n
         Me.btnRestore.PressedImage = My.Resources.Resources.btnRestore_d
         Me.btnRestore.ShowFocusRect = False
