@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CustomListView
 
 ''' <summary>
@@ -6,10 +5,6 @@ Imports CustomListView
 ''' sorting, cursor moves and selection.
 ''' </summary>
 Public Class ControlLibraryTests
-
-    Private Shared Sub Raise(target As Control, method As String, e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {e})
-    End Sub
 
     <Fact>
     Public Sub NumberOnlyBoxRefusesLettersAndTakesDigitsAndPoint()

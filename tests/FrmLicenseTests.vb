@@ -1,8 +1,7 @@
 ''' <summary>
 ''' The 設定 tab (frmLicense) inside frmMain as the program creates it, on a copy of the template
 ''' database and a fresh licence database in the test's AppData. The file dialogs and message
-''' boxes the tab opens are answered by a timer (Mono's dialog forms: the file name box and the
-''' accept button; the message box's text is its private msgbox_text).
+''' boxes the tab opens are answered by Answering.
 ''' </summary>
 Public Class FrmLicenseTests
     Implements IDisposable
@@ -23,7 +22,7 @@ Public Class FrmLicenseTests
         Utilities.FirstLaunchDateTime = DateTime.Now
         main = New frmMain
         ' A fresh database has no paper chosen: the label tab warns at the start.
-        Answer(Nothing, Sub() main.Show())
+        Answering(Sub() main.Show(), DialogResult.OK)
         license = main.MdiChildren.OfType(Of frmLicense)().Single()
         main.btnLicense.PerformClick()
     End Sub
@@ -38,35 +37,6 @@ Public Class FrmLicenseTests
         Directory.Delete(dir, True)
     End Sub
 
-    ''' <summary>
-    ''' Runs the click while a timer answers each dialog it opens: a file dialog gets fileName and
-    ''' is accepted, a message box is closed. Returns the messages shown.
-    ''' </summary>
-    Private Function Answer(fileName As String, click As Action) As List(Of String)
-        Dim messages As New List(Of String)
-        Dim answered As New List(Of Form)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not answered.Contains(x)).ToList()
-                                   answered.Add(f)
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       messages.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
-                                   Else
-                                       f.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
-                                   End If
-                                   CType(f.AcceptButton, Button).PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            click()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return messages
-    End Function
-
     <Fact>
     Public Sub TabShowsTrialDaysOnFreshLicenceDatabase()
         Assert.Same(license, main.ActiveMdiChild)
@@ -76,7 +46,7 @@ Public Class FrmLicenseTests
     <Fact>
     Public Sub WrongKeyIsRefusedWithTheStartsMessage()
         license.txtLicenseKey.Text = "WRONG-KEY-0000"
-        Dim messages = Answer(Nothing, Sub() license.btnRegister.PerformClick())
+        Dim messages = Answering(Sub() license.btnRegister.PerformClick(), DialogResult.OK)
         Assert.Equal({"製品ライセンスが正しく認証されませんでした。入力内容をご確認下さい。"}, messages)
         Assert.False(Utilities.FullyLicensed)
         Assert.Equal("", Utilities.FullLicenseKey)
@@ -85,7 +55,7 @@ Public Class FrmLicenseTests
     <Fact>
     Public Sub BackupWritesACopyOfTheDatabase()
         Dim target As String = Path.Combine(dir, "backup.xdb")
-        Dim messages = Answer(target, Sub() license.btnBackUp.PerformClick())
+        Dim messages = Answering(Sub() license.btnBackUp.PerformClick(), target, DialogResult.OK)
         Assert.Equal({"バックアップに成功しました"}, messages)
         Assert.Equal(File.ReadAllBytes(dbPath), File.ReadAllBytes(target))
     End Sub
@@ -101,7 +71,7 @@ Public Class FrmLicenseTests
         db.DBClose()
 
         Assert.False(Utilities.FullyLicensed)
-        Dim messages = Answer(source, Sub() license.btnRestore.PerformClick())
+        Dim messages = Answering(Sub() license.btnRestore.PerformClick(), source, DialogResult.OK)
         Assert.Equal({"復元に失敗しました"}, messages)
         Assert.Equal(dbPath, DBManager.strDBPath)
         Dim dt As DataTable = Nothing

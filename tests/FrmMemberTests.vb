@@ -1,9 +1,7 @@
 ''' <summary>
 ''' The 住所録 tab (frmMember) and the address picker it opens (frmSearchAddress), created and shown
 ''' as frmMain does, on a copy of the template database. Clicks are PerformClick or the control's
-''' own On* raiser. Dialogs are answered by a timer that runs inside their modal loop: Mono's
-''' message box (its private msgbox_text, its buttons by their text), the file dialog (the file
-''' name box and the accept button) and the picker.
+''' own On* raiser. Message boxes, the file dialog and the picker are answered by Answering.
 ''' </summary>
 Public Class FrmMemberTests
     Implements IDisposable
@@ -28,41 +26,6 @@ Public Class FrmMemberTests
         File.Delete(dbPath)
     End Sub
 
-    ''' <summary>
-    ''' Runs the click while a timer answers each modal form it opens: a message box is answered
-    ''' with reply, any other form is handed to other. Returns the messages shown.
-    ''' </summary>
-    Private Function Answer(click As Action, Optional reply As DialogResult = DialogResult.OK, Optional other As Action(Of Form) = Nothing) As List(Of String)
-        Dim messages As New List(Of String)
-        Dim answered As New List(Of Form)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not answered.Contains(x)).ToList()
-                                   answered.Add(d)
-                                   If d.GetType().Name = "MessageBoxForm" Then
-                                       messages.Add(d.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(d))
-                                       Dim buttons = d.Controls.OfType(Of Button)()
-                                       Dim pressed As Button = If(buttons.FirstOrDefault(Function(x) x.Text = reply.ToString()), buttons.First())
-                                       pressed.PerformClick()
-                                   Else
-                                       other(d)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            click()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return messages
-    End Function
-
-    Private Shared Sub Raise(target As Control, method As String, e As EventArgs)
-        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {e})
-    End Sub
-
     Private Shared Function Names(list As ListView) As String()
         Return list.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text).ToArray()
     End Function
@@ -79,7 +42,7 @@ Public Class FrmMemberTests
     ''' <summary>Fills the name and saves, as the user does on the add screen.</summary>
     Private Function AddMember(name As String) As List(Of String)
         f.txtName.Text = name
-        Return Answer(Sub() f.btnSave.PerformClick())
+        Return Answering(Sub() f.btnSave.PerformClick(), DialogResult.OK)
     End Function
 
     ''' <summary>Double-clicks the list row holding name.</summary>
@@ -127,7 +90,7 @@ Public Class FrmMemberTests
         Open(f.lsvMember, "山田太郎")
         f.txtName.Text = "山田花子"
 
-        Assert.Equal({"編集しました"}, Answer(Sub() f.btnSave.PerformClick()))
+        Assert.Equal({"編集しました"}, Answering(Sub() f.btnSave.PerformClick(), DialogResult.OK))
 
         Assert.Equal({"山田花子"}, Names(f.lsvMember))
         Assert.Equal({"山田花子"}, Rows("SELECT MEMBER_NM FROM T_MEMBER").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
@@ -138,7 +101,7 @@ Public Class FrmMemberTests
         AddMember("山田太郎")
         Open(f.lsvMember, "山田太郎")
 
-        Assert.Equal({"ID 1：山田太郎 を削除しますか？", "削除しました"}, Answer(Sub() f.btnDelete.PerformClick(), DialogResult.Yes))
+        Assert.Equal({"ID 1：山田太郎 を削除しますか？", "削除しました"}, Answering(Sub() f.btnDelete.PerformClick(), DialogResult.Yes, DialogResult.OK))
 
         Assert.Empty(Names(f.lsvMember))
         Assert.Equal(1L, Rows("SELECT DELETED_FLG FROM T_MEMBER").Rows(0)(0))
@@ -151,8 +114,8 @@ Public Class FrmMemberTests
         f.txtPostCD2_01.Text = "999"
         f.txtPostCD2_02.Text = "9999"
 
-        Assert.Empty(Answer(Sub() f.btnSearchPostCode1.PerformClick()))
-        Assert.Equal({"入力された郵便番号の住所データがありません"}, Answer(Sub() f.btnSearchPostCode2.PerformClick()))
+        Assert.Empty(Answering(Sub() f.btnSearchPostCode1.PerformClick()))
+        Assert.Equal({"入力された郵便番号の住所データがありません"}, Answering(Sub() f.btnSearchPostCode2.PerformClick(), DialogResult.OK))
 
         Assert.Equal("東京都千代田区千代田", f.txtAdd1_01.Text)
         Assert.Equal("", f.txtAdd2_01.Text)
@@ -161,14 +124,15 @@ Public Class FrmMemberTests
     <Fact>
     Public Sub PickerFillsPostCodeAndAddressFromPrefectureCityAndTown()
         Dim cities As String() = Nothing
-        Answer(Sub() f.btnSearch2.PerformClick(), other:=Sub(d)
-                                                             Dim p = DirectCast(d, frmSearchAddress)
-                                                             p.cmbPrefecture.SelectedIndex = p.cmbPrefecture.FindStringExact("東京都")
-                                                             cities = p.cmbCity.Items.Cast(Of String)().ToArray()
-                                                             p.cmbCity.SelectedIndex = p.cmbCity.FindStringExact("中央区")
-                                                             p.lsvResult.Items(0).Selected = True
-                                                             p.btnSelect1.PerformClick()
-                                                         End Sub)
+        Answering(Sub() f.btnSearch2.PerformClick(),
+                  CType(Sub(d As Form)
+                            Dim p = DirectCast(d, frmSearchAddress)
+                            p.cmbPrefecture.SelectedIndex = p.cmbPrefecture.FindStringExact("東京都")
+                            cities = p.cmbCity.Items.Cast(Of String)().ToArray()
+                            p.cmbCity.SelectedIndex = p.cmbCity.FindStringExact("中央区")
+                            p.lsvResult.Items(0).Selected = True
+                            p.btnSelect1.PerformClick()
+                        End Sub, Action(Of Form)))
 
         Assert.Equal({"千代田区", "中央区", "新宿区", "渋谷区"}, cities)
         Assert.Equal("104", f.txtPostCD2_01.Text)
@@ -183,11 +147,7 @@ Public Class FrmMemberTests
                                  "鈴木一郎,ichiro@example.jp,100-0001,東京都,千代田区,1-2-3,日本,03-1111-2222,,同僚",
                                  """佐藤, 花子"",,060-0001,北海道,札幌市,4-5,日本,,080-3333-4444,"})
         Try
-            Dim messages = Answer(Sub() f.btnImport.PerformClick(), other:=Sub(d)
-                                                                              d.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = csv
-                                                                              CType(d.AcceptButton, Button).PerformClick()
-                                                                          End Sub)
-            Assert.Equal({"インポートに成功しました"}, messages)
+            Assert.Equal({"インポートに成功しました"}, Answering(Sub() f.btnImport.PerformClick(), csv, DialogResult.OK))
         Finally
             File.Delete(csv)
         End Try
@@ -205,7 +165,7 @@ Public Class FrmMemberTests
         f.txtName_Seal.Text = "山田花子"
         f.cmbSealType.SelectedIndex = 1
 
-        Assert.Equal({"登録しました"}, Answer(Sub() f.btnSave_Seal.PerformClick()))
+        Assert.Equal({"登録しました"}, Answering(Sub() f.btnSave_Seal.PerformClick(), DialogResult.OK))
 
         Assert.Equal({"山田花子"}, Names(f.lsvSeal))
         Dim row As DataRow = Rows("SELECT * FROM T_NAME_SEAL").Rows(0)

@@ -8,46 +8,28 @@ Public Class FrmSearchTests
 
     Private ReadOnly dbPath As String = Path.Combine(Path.GetTempPath(), "FrmSearchTests_" & Guid.NewGuid().ToString("N") & ".mdb")
     Private ReadOnly oldDBPath As String = DBManager.strDBPath
-    Private ReadOnly db As New DBManager
     Private ReadOnly owner As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(100, 300)}
     Private ReadOnly button As New Button With {.Location = New Point(22, 44), .Size = New Size(60, 24)}
 
     Public Sub New()
         File.WriteAllBytes(dbPath, Global.LabelPrintType12WithMember.My.Resources.MemberForLabel)
         DBManager.strDBPath = dbPath
-        Assert.True(db.DBConnect(DBManager.ConType.Jet, dbPath, True))
         owner.Controls.Add(button)
         owner.Show()
-        AddRow("T_MEMBER", "MEMBER_NM", "山田太郎", "MEMBER_NM_KN", "やまだたろう", "POST_CD1_01", "100", "POST_CD1_02", "0001", "ADR_CITY1", "東京都千代田区", "ADR_NUMBER1", "1-1", "OPTION_INT_01", 0)
-        AddRow("T_MEMBER", "MEMBER_NM", "鈴木花子", "MEMBER_NM_KN", "すずきはなこ", "POST_CD1_01", "530", "POST_CD1_02", "0001", "ADR_CITY1", "大阪府大阪市北区", "ADR_NUMBER1", "2-2", "OPTION_INT_01", 0)
-        AddRow("T_NAME_SEAL", "NAME_SEAL_NM", "山田花子", "NAME_SEAL_KN", "やまだはなこ", "NAME_SEAL_TYPE", 2)
-        AddRow("T_NAME_SEAL", "NAME_SEAL_NM", "山田商店", "NAME_SEAL_KN", "やまだしょうてん", "NAME_SEAL_TYPE", 4)
+        FrmLabelPrintTests.AddRow("T_MEMBER", "MEMBER_NM", "山田太郎", "MEMBER_NM_KN", "やまだたろう", "POST_CD1_01", "100", "POST_CD1_02", "0001", "ADR_CITY1", "東京都千代田区", "ADR_NUMBER1", "1-1", "OPTION_INT_01", 0)
+        FrmLabelPrintTests.AddRow("T_MEMBER", "MEMBER_NM", "鈴木花子", "MEMBER_NM_KN", "すずきはなこ", "POST_CD1_01", "530", "POST_CD1_02", "0001", "ADR_CITY1", "大阪府大阪市北区", "ADR_NUMBER1", "2-2", "OPTION_INT_01", 0)
+        FrmLabelPrintTests.AddRow("T_NAME_SEAL", "NAME_SEAL_NM", "山田花子", "NAME_SEAL_KN", "やまだはなこ", "NAME_SEAL_TYPE", 2)
+        FrmLabelPrintTests.AddRow("T_NAME_SEAL", "NAME_SEAL_NM", "山田商店", "NAME_SEAL_KN", "やまだしょうてん", "NAME_SEAL_TYPE", 4)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         owner.Dispose()
-        db.DBClose()
         DBManager.strDBPath = oldDBPath
         File.Delete(dbPath)
     End Sub
 
-    ''' <summary>Adds a live row the way the edit screens do (DataTable and DB_Update).</summary>
-    Private Sub AddRow(table As String, ParamArray pairs() As Object)
-        Dim dt As DataTable = Nothing
-        Dim da As Object = Nothing
-        Assert.True(db.SelectData("SELECT * FROM " & table, dt, da) >= 0)
-        Dim dr As DataRow = dt.NewRow
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            dr(pairs(i)) = pairs(i + 1)
-        Next
-        dr("DELETED_FLG") = 0
-        dr("UPDATE_TIME") = Date.Now
-        dt.Rows.Add(dr)
-        Assert.True(db.DB_Update(dt, da))
-    End Sub
-
     ''' <summary>The input control on the row whose caption is name.</summary>
-    Private Function Condition(f As frmSearch, name As String) As Control
+    Friend Shared Function Condition(f As frmSearch, name As String) As Control
         Dim ctrls = f.pnlSearch.Controls
         For i As Integer = 0 To ctrls.Count - 1
             If TypeOf ctrls(i) Is Label AndAlso ctrls(i).Text = name Then Return ctrls(i + 1)

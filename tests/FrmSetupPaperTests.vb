@@ -26,22 +26,6 @@ Public Class FrmSetupPaperTests
         paper.Show()
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button, answering the message box it opens. MessageBox.Show runs its own modal
-    ''' loop; a timer ticking in that loop sets the box's DialogResult, which closes it under Mono.
-    ''' </summary>
-    Private Shared Sub ClickAnswering(button As Button, answer As DialogResult)
-        Using t As New Timer With {.Interval = 300}
-            AddHandler t.Tick, Sub()
-                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                       f.DialogResult = answer
-                                   Next
-                               End Sub
-            t.Start()
-            button.PerformClick()
-        End Using
-    End Sub
-
     Private Function Catalogue() As String()
         Return paper.cmbSpecList.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray()
     End Function
@@ -67,7 +51,7 @@ Public Class FrmSetupPaperTests
         paper.txtLeftMargin.Text = "15"
         paper.txtTopMargin.Text = "20"
         paper.txtHorizontalSpace.Text = "2.5"
-        ClickAnswering(paper.btnChangeLabelSetting, DialogResult.OK)
+        Answering(Sub() paper.btnChangeLabelSetting.PerformClick(), DialogResult.OK)
 
         Assert.Contains("【カスタム】 はがき （2×5面）", Catalogue())
         Assert.Equal("【カスタム】 はがき （2×5面）", paper.cmbSpecList.Text)
@@ -82,7 +66,7 @@ Public Class FrmSetupPaperTests
         Open()
         paper.cmbSpecList.SelectedIndex = 1
         Assert.Equal("86.4", paper.txtLabelWidth.Text)
-        ClickAnswering(paper.btnApplyLabelSetting, DialogResult.OK)
+        Answering(Sub() paper.btnApplyLabelSetting.PerformClick(), DialogResult.OK)
 
         Assert.Equal(1, Utilities.PrintCurrentPaper)
         Assert.Equal({2, 6}, {Utilities.PrintHorizontalCount, Utilities.PrintVerticalCount})
@@ -104,7 +88,7 @@ Public Class FrmSetupPaperTests
         Open()
         Assert.Equal("【カスタム】 封筒 （1×2面）", paper.cmbSpecList.Text)
 
-        ClickAnswering(paper.btnDelete, DialogResult.Yes)
+        Answering(Sub() paper.btnDelete.PerformClick(), DialogResult.Yes)
 
         Assert.Equal("1", SheetRow("封筒")("deleted_flg").ToString)
         Assert.DoesNotContain("【カスタム】 封筒 （1×2面）", Catalogue())

@@ -48,7 +48,7 @@ Public Class PrintTests
                 g.Clear(Color.White)
                 Dim bounds As New Rectangle(0, 0, 827, 1169)
                 Dim e As New PrintPageEventArgs(g, bounds, bounds, New PageSettings())
-                GetType(frmLabelPrint).GetField("cntPrintCurrent", FrmLabelPrintTests.Flags).SetValue(form, -1)
+                GetType(frmLabelPrint).GetField("cntPrintCurrent", Flags).SetValue(form, -1)
                 Invoke("printAddressLabelPage", e)
                 Assert.False(e.HasMorePages)
             End Using
