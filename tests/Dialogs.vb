@@ -26,11 +26,15 @@ Friend Module Dialogs
                                If dlg Is Nothing OrElse dlg Is answered Then Return
                                answered = dlg
                                Dim answer As Object = If(pending.Count > 0, pending.Dequeue(), DialogResult.Cancel)
+                               ' A file dialog or a window worked by the test may open another one: that is done
+                               ' after this tick returns, so the timer goes on to answer (or cancel) it.
                                If TypeOf answer Is String Then
-                                   dlg.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = answer
-                                   CType(dlg.AcceptButton, Button).PerformClick()
+                                   dlg.BeginInvoke(New MethodInvoker(Sub()
+                                                                         dlg.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = answer
+                                                                         CType(dlg.AcceptButton, Button).PerformClick()
+                                                                     End Sub))
                                ElseIf TypeOf answer Is Action(Of Form) Then
-                                   CType(answer, Action(Of Form))(dlg)
+                                   dlg.BeginInvoke(New MethodInvoker(Sub() CType(answer, Action(Of Form))(dlg)))
                                Else
                                    Dim text As Reflection.FieldInfo = dlg.GetType().GetField("msgbox_text", Flags)
                                    If text IsNot Nothing Then texts.Add(text.GetValue(dlg))
