@@ -12,11 +12,8 @@ Public Class FrmHelpTests
 
     Public Sub New()
         If Directory.Exists(helpPath) Then Directory.Delete(helpPath, True)
-        Directory.CreateDirectory(Utilities.LabelPrintInfoPath)
-        File.WriteAllBytes(Utilities.LabelPrintDBFilePath, Global.LabelPrintType12WithMember.My.Resources.MemberForLabel)
-        DBManager.strDBPath = Utilities.LabelPrintDBFilePath
         ' A paper is chosen, so the label tab that frmMain's Load opens last shows no warning box.
-        Utilities.PrintCurrentPaper = 1
+        FrmLabelPrintTests.NewDatabase(0)
         main = New frmMain
         main.Show()
         main.btnHelp.PerformClick()

@@ -9,9 +9,7 @@ Public Class FrmSetupPaperTests
     Private paper As frmSetupPaper
 
     Public Sub New()
-        Utilities.CreateDirectory(Utilities.LabelPrintInfoPath)
-        File.WriteAllBytes(Utilities.LabelPrintDBFilePath, Global.LabelPrintType12WithMember.My.Resources.MemberForLabel)
-        DBManager.strDBPath = Utilities.LabelPrintDBFilePath
+        FrmLabelPrintTests.NewDatabase(0, noPaper:=True)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
