@@ -441,7 +441,7 @@ Public Class Utilities
         Dim sql As String
         Try
             db = New DBManager
-            db.DBConnect(DBManager.ConType.Last, LabelPrintLicenseDBFilePath, False)
+            db.DBConnect(DBManager.ConType.Last, LabelPrintLicenseDBFilePath, True)
 
             sql = String.Format("select top 1 val from t_settings where nm='{0}' order by val desc", name)
             If db.SelectData(sql, dt) >= 0 Then
@@ -472,7 +472,7 @@ Public Class Utilities
 
         Try
             db = New DBManager
-            db.DBConnect(DBManager.ConType.Last, LabelPrintLicenseDBFilePath, False)
+            db.DBConnect(DBManager.ConType.Last, LabelPrintLicenseDBFilePath, True)
             sql = String.Format("select top 1 * from t_settings where nm='{0}' order by val desc", name)
             If db.SelectData(sql, dt, da) >= 0 Then
                 If dt.Rows.Count >= 1 Then

@@ -60,23 +60,30 @@ Public Class FrmLicenseTests
         Assert.Equal(File.ReadAllBytes(dbPath), File.ReadAllBytes(target))
     End Sub
 
+    ''' <summary>
+    ''' On a trial, a backup whose own t_settings claims a full licence is refused: the licence is
+    ''' read from the licence database, not from the chosen file.
+    ''' </summary>
     <Fact>
-    Public Sub RestoreWithoutFullLicenceLeavesTheDatabase()
-        ' The chosen file differs from the database by one setting row.
+    Public Sub RestoreOfABackupClaimingAFullLicenceIsRefusedOnATrial()
+        ' The start's database check has run, so a connection type is known, as in the running program.
+        Dim app As New Global.LabelPrintType12WithMember.My.MyApplication
+        Assert.True(app.GetType().GetMethod("Check_DB_Connection", Flags).Invoke(app, Nothing))
         Dim source As String = Path.Combine(dir, "other.xdb")
         File.Copy(dbPath, source)
         Dim db As New DBManager
         Assert.True(db.DBConnect(DBManager.ConType.Last, source, True))
-        Assert.Equal(1, db.ExecuteCommand("insert into t_settings (nm, val) values ('frmlicense.test', 'restored')"))
+        Assert.Equal(1, db.ExecuteCommand("insert into t_settings (nm, val) values ('product.license.full." & Utilities.ProductCode & "', '1')"))
         db.DBClose()
 
         Assert.False(Utilities.FullyLicensed)
         Dim messages = Answering(Sub() license.btnRestore.PerformClick(), source, DialogResult.OK)
         Assert.Equal({"復元に失敗しました"}, messages)
+        Assert.False(Utilities.FullyLicensed)
         Assert.Equal(dbPath, DBManager.strDBPath)
         Dim dt As DataTable = Nothing
         Assert.True(db.DBConnect(DBManager.ConType.Last, dbPath, True))
-        Assert.Equal(0, db.SelectData("select * from t_settings where nm='frmlicense.test'", dt))
+        Assert.Equal(0, db.SelectData("select * from t_settings where nm like 'product.license.%'", dt))
         db.DBClose()
     End Sub
 End Class

@@ -44,14 +44,33 @@ Public Class StartTests
         Assert.Equal(New Byte() {1, 2, 3}, File.ReadAllBytes(Utilities.LabelPrintDBFilePath))
     End Sub
 
+    ''' <summary>The product.license.* names stored in a database file's t_settings.</summary>
+    Private Shared Function LicenceRows(file As String) As String()
+        Dim db As New DBManager
+        Dim dt As DataTable = Nothing
+        Assert.True(db.DBConnect(DBManager.ConType.Last, file, True))
+        db.SelectData("select nm from t_settings where nm like 'product.license.%' order by nm", dt)
+        db.DBClose()
+        Return dt.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' After the start's database check (a connection type known, as in the running program) the
+    ''' first launch and the licence rows go to the licence database, not the address database.
+    ''' </summary>
     <Fact>
-    Public Sub FirstStartRecordsTheFirstLaunchAndLaterStartsReadItBack()
+    Public Sub FirstStartRecordsTheFirstLaunchInTheLicenceDatabaseAndLaterStartsReadItBack()
         Assert.True(RunStep("EnsureDBFileExisting"))
+        Assert.True(RunStep("Check_DB_Connection"))
         Assert.True(RunStep("Check_TrialLicense"))
         Assert.True(Utilities.FirstLaunch)
         Assert.InRange(Utilities.TimeSpanAvailableTrialLicense, TimeSpan.FromHours(23.9), TimeSpan.FromDays(1))
         Dim first As DateTime = Utilities.FirstLaunchDateTime
+        Assert.True(Utilities.ClearFullLicense())
 
+        Dim code As String = Utilities.ProductCode
+        Assert.Equal({"product.license.firstlaunch." & code, "product.license.full." & code, "product.license.key." & code}, LicenceRows(Utilities.LabelPrintLicenseDBFilePath))
+        Assert.Empty(LicenceRows(Utilities.LabelPrintDBFilePath))
         Assert.True(RunStep("Check_TrialLicense"))
         Assert.False(Utilities.FirstLaunch)
         Assert.Equal(first, Utilities.FirstLaunchDateTime, TimeSpan.FromSeconds(1))
