@@ -188,6 +188,31 @@ Public Class FrmMemberTests
         Assert.Equal({"鈴木一郎", "阿部花子"}, Names(f.lsvMember))
     End Sub
 
+    ''' <summary>
+    ''' Typed into the name box in frmMain as the program creates it: leaving the tab asks, Yes drops
+    ''' the edit, and a new edit in the same box after coming back is asked about again.
+    ''' </summary>
+    <Fact>
+    Public Sub EditAfterADiscardedEditIsAskedAboutAgain()
+        FrmLabelPrintTests.NewDatabase(0)
+        Using main As New frmMain
+            main.Show()
+            main.btnMember.PerformClick()
+            Dim member As frmMember = main.MdiChildren.OfType(Of frmMember)().Single()
+            For Each name As String In {"佐藤 花子", "鈴木 一郎"}
+                For Each c As Char In name
+                    Dim m As Message = Message.Create(member.txtName.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)
+                    member.txtName.GetType().GetMethod("WndProc", Flags).Invoke(member.txtName, {m})
+                Next
+                Assert.Equal(name, member.txtName.Text)
+                Assert.True(member.TextChangeFlg)
+                Assert.Equal({"編集中のデータを保存しないでフォームを閉じますか？"}, Answering(Sub() main.btnSetPaper.PerformClick(), DialogResult.Yes))
+                main.btnMember.PerformClick()
+                Assert.Equal("", member.txtName.Text)
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ChangingTheSealTypeMarksAnUnsavedEdit()
         f.cmbSealType.SelectedIndex = 0

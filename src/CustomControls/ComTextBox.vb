@@ -19,6 +19,17 @@ Namespace Global.ComTextBox
         Public Property ColorChange As Boolean = False
         Public Property Tag2 As Object = Nothing
 
+        ''' <summary>コードから設定したテキストは Windows と同じく未編集 (Modified = False) とする</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                Modified = False
+            End Set
+        End Property
+
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             If NumberOnly AndAlso Not Char.IsControl(e.KeyChar) AndAlso
                 Not ((e.KeyChar >= "0"c AndAlso e.KeyChar <= "9"c) OrElse e.KeyChar = "."c) Then
