@@ -269,7 +269,7 @@ Public Class AddressLabelControl
                 ' The hyphen goes after the first three characters following the mark, so
                 ' "〒1234567" becomes "〒123-4567". Three or fewer characters give no match and no
                 ' hyphen.
-                sPost = Regex.Replace(sPost, "^(〒...)(..*)$", "$1-$2")
+                sPost = Regex.Replace(sPost, "^(〒...)([^-].*)$", "$1-$2")
             End If
         End If
 
@@ -313,9 +313,13 @@ Public Class AddressLabelControl
             End If
         End If
 
-        g.FillRectangle(New System.Drawing.SolidBrush(Me.BackColor), 0, 0, labelWidth, labelHeight)
+        Using backBrush As New System.Drawing.SolidBrush(Me.BackColor)
+            g.FillRectangle(backBrush, 0, 0, labelWidth, labelHeight)
+        End Using
         ' Minus one keeps the right and bottom border pixels inside the control.
-        g.DrawRectangle(New System.Drawing.Pen(Me.BorderColor), 0, 0, labelWidth - 1, labelHeight - 1)
+        Using borderPen As New System.Drawing.Pen(Me.BorderColor)
+            g.DrawRectangle(borderPen, 0, 0, labelWidth - 1, labelHeight - 1)
+        End Using
         If gAntiAlias Then
             e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
         End If
@@ -348,6 +352,7 @@ Public Class AddressLabelControl
                         xPos = labelWidth - ls.Width - xStart
                     End If
                     g.DrawString(ss(i), sFont2, StringBrushA, xPos, ySpace * i + (ySpace - ls3.Height) / 2)
+                    sFont2.Dispose()
                 Else
                     ls = g.MeasureString(ss(i), sFont)
                     xPos = xStart
@@ -397,6 +402,7 @@ Public Class AddressLabelControl
                     xPos = labelWidth - ls.Width - xStart
                 End If
                 g.DrawString(gAddress2, sFont2, StringBrushA, xPos, yStart + (fontHeightScaled * 2.0) + (spaceScaled * 2.05) + yAdjustRate * 1.25)
+                sFont2.Dispose()
             Else
                 ls = g.MeasureString(gAddress1, sFont)
                 xPos = xStart
@@ -438,6 +444,7 @@ Public Class AddressLabelControl
                     xPos = labelWidth - ls.Width - xStart
                 End If
                 g.DrawString(s2, sFont2, StringBrushA, xPos, yStart + (fontHeightScaled * 5.0) + (spaceScaled * 3.0) + yAdjustRate * 2.2)
+                sFont2.Dispose()
             Else
                 ls = g.MeasureString(s1, sFont)
                 xPos = xStart
@@ -457,6 +464,9 @@ Public Class AddressLabelControl
                 g.DrawString(s2, sFont, StringBrushA, xPos, yStart + (fontHeightScaled * 5.0) + (spaceScaled * 3.0) + yAdjustRate * 2.2)
             End If
         End If
+
+        StringBrushA.Dispose()
+        sFont.Dispose()
 
         ' Resets the hint whether or not anti-aliasing was turned on above.
         e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.SystemDefault
