@@ -71,10 +71,9 @@ Public Class DBManager
 
         DBConnect = False
         Try
-            ' With force False an already open connection is kept, and GetDBState may reconnect
-            ' with the last type. With force True, AndAlso skips the check and a new connection is
-            ' always opened.
-            If (force = False AndAlso GetDBState(force = False) = True) = False Then
+            ' With force False an already open connection is kept. With force True, AndAlso skips
+            ' the check and a new connection is always opened.
+            If (force = False AndAlso GetDBState(False) = True) = False Then
                 If (type = ConType.Last) Then
                     ' If no type was ever chosen, this stays Unknown, so the Jet provider is used
                     ' and no later auto-reconnect happens.
@@ -97,6 +96,7 @@ Public Class DBManager
                     strCon = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & strDB
                 End If
 
+                If (mobjConnection Is Nothing = False) Then mobjConnection.Dispose()
                 mobjConnection = New OleDbConnection(strCon)
                 mobjConnection.Open()
 
@@ -110,7 +110,7 @@ Public Class DBManager
             ' attempt.
             DBConnect = GetDBState(False)
         Catch objEx
-            If (mobjConnection.State <> ConnectionState.Closed) Then
+            If (mobjConnection Is Nothing = False) Then
                 mobjConnection.Close()
                 mobjConnection.Close()
                 mobjConnection.Dispose()
