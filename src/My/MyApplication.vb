@@ -264,6 +264,7 @@ Namespace My
                         ' progress dialog runs on its own thread.
                         proc = Process.Start(acepath, "/passive")
                         proc.WaitForExit()
+                        proc.Dispose()
                         Console.WriteLine("MyApplication.Startup: Installed ACE Component.")
                         progressDialogComplete()
                         ' Waits 3 seconds after the installer exits, before the single ACE retry.
@@ -330,8 +331,10 @@ Namespace My
                         ' DoEvents pumps this thread's messages so the dialog keeps repainting.
                         ' The bar is set to 5 of 100 every 3 seconds.
                         frmProgress.Progress(5, 100)
-                        My.Application.DoEvents()
-                        Thread.Sleep(3000)
+                        For i As Integer = 1 To 60
+                            My.Application.DoEvents()
+                            Thread.Sleep(50)
+                        Next
                     End While
                 Catch ex As Exception
                     Console.WriteLine("MyApplication.progressDialogStart: {0}", ex.StackTrace)

@@ -30,4 +30,8 @@ Friend Class Process
     Public Sub WaitForExit()
         mProcess.WaitForExit()
     End Sub
+
+    Public Sub Dispose()
+        mProcess.Dispose()
+    End Sub
 End Class
