@@ -331,7 +331,7 @@ Public Class SQL
     'SearchDialog(SalesPlan01-Used-Filter）
     Public Const SearchDialog_Select_SalesPlan01_Used_Filter As String _
        = "select io.in_order_id, io.in_order_nm, s.sales_dt, s.material_id, m.material_nm, sum(s.count) sum_count, u.nm unit_nm, " _
-       & "	(case when {1}<=day(s.sales_dt - interval day(s.sales_dt) day + interval 1 month) " _
+       & "	(case when {1}<=day(last_day(s.sales_dt)) " _
        & "	 then (case when day(s.sales_dt)<={1} " _
        & "		then (s.sales_dt - interval (day(s.sales_dt)-{1}) day) " _
        & "		else (s.sales_dt - interval (day(s.sales_dt)-{1}) day + interval 1 month) " _
@@ -358,7 +358,7 @@ Public Class SQL
       & "	from in_order io " _
       & "	inner join" _
       & "		((select in_order_id, material_id, sum(count) used_count, 0 plan_count from sales where in_order_id={0} and deleted_flg=0 group by material_id)" _
-      & "			union" _
+      & "			union all" _
       & "		(select in_order_id, material_id, 0 used_count, count plan_count from sales_plan where in_order_id={0} and deleted_flg=0)) t " _
       & "			on io.in_order_id=t.in_order_id " _
       & "	inner join material m on t.material_id=m.material_id " _
@@ -462,9 +462,9 @@ Public Class SQL
       = "select io.in_order_id, io.in_order_dt, io.in_order_nm, ost.nm status_nm, m.member_nm, m.member_nm_kn, m.member_nm_s, m.member_nm_kn_s, " _
       & "	sum(ioa.add_in_price) sum_add_price, dw.sum_worker, dm.sum_material_cost, de.sum_expense, " _
       & "	sum(ioa.add_in_price)/dw.sum_worker price_a_worker, dw.sum_work_cost, " _
-      & "	(dw.sum_work_cost + dm.sum_material_cost + de.sum_expense) sum_cost,  " _
-      & "	(sum(ioa.add_in_price)-(dw.sum_work_cost + dm.sum_material_cost + de.sum_expense)) gross_profit,  " _
-      & "	(100*(1-(dw.sum_work_cost + dm.sum_material_cost + de.sum_expense)/sum(ioa.add_in_price))) gross_profit_ratio, io.in_order_display_no " _
+      & "	(coalesce(dw.sum_work_cost,0) + coalesce(dm.sum_material_cost,0) + coalesce(de.sum_expense,0)) sum_cost,  " _
+      & "	(sum(ioa.add_in_price)-(coalesce(dw.sum_work_cost,0) + coalesce(dm.sum_material_cost,0) + coalesce(de.sum_expense,0))) gross_profit,  " _
+      & "	(100*(1-(coalesce(dw.sum_work_cost,0) + coalesce(dm.sum_material_cost,0) + coalesce(de.sum_expense,0))/sum(ioa.add_in_price))) gross_profit_ratio, io.in_order_display_no " _
       & "	from in_order io " _
       & "	inner join member m on io.member_id=m.member_id and m.deleted_flg=0 " _
       & "	inner join order_status_type ost on io.in_order_status_id=ost.id " _
@@ -485,8 +485,8 @@ Public Class SQL
        = "select io.in_order_id, io.in_order_dt, io.in_order_nm, ost.nm status_nm, m.member_nm, m.member_nm_kn, m.member_nm_s, m.member_nm_kn_s, " _
        & "ios.sum_add_price_in, oos.sum_add_price_os, s.sum_profit, (ios.sum_add_price_in - oos.sum_add_price_os) gross_profit, " _
        & "(100*((ios.sum_add_price_in - oos.sum_add_price_os) / ios.sum_add_price_in)) gross_profit_ratio, s.sum_profit, " _
-       & "(ios.sum_add_price_in - oos.sum_add_price_os + s.sum_profit) gross_profit_inc_mat, " _
-       & "(100*((ios.sum_add_price_in - oos.sum_add_price_os + s.sum_profit) / ios.sum_add_price_in)) gross_profit_ratio_inc_mat, io.in_order_display_no " _
+       & "(ios.sum_add_price_in - oos.sum_add_price_os + coalesce(s.sum_profit,0)) gross_profit_inc_mat, " _
+       & "(100*((ios.sum_add_price_in - oos.sum_add_price_os + coalesce(s.sum_profit,0)) / ios.sum_add_price_in)) gross_profit_ratio_inc_mat, io.in_order_display_no " _
        & "from in_order io " _
        & "inner join outside_order oo on io.in_order_id=oo.in_order_id and oo.deleted_flg=0 " _
        & "inner join member m on io.member_id=m.member_id and m.deleted_flg=0 " _
@@ -522,12 +522,12 @@ Public Class SQL
        & "		from in_cash_report icr where icr.in_order_id=io.in_order_id " _
        & "		and icr.in_cash_dt<cast('{0}-{1}-01' as DATE) and icr.deleted_flg=0),0) sum_in_cash_past, " _
        & "	coalesce((select sum(ooa.add_os_price) " _
-       & "		from outside_order_add ooa where ooa.os_order_id=oo.os_order_id and ooa.deleted_flg=0),0) sum_add_os_price, " _
+       & "		from outside_order_add ooa where ooa.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) and ooa.deleted_flg=0),0) sum_add_os_price, " _
        & "		coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " _
-       & "		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " _
+       & "		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " _
        & "		and year(ocr.os_cash_dt)={0} and month(ocr.os_cash_dt)={1} and ocr.deleted_flg=0),0) sum_os_cash_cur, " _
        & "	coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " _
-       & "		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " _
+       & "		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " _
        & "		and ocr.os_cash_dt<cast('{0}-{1}-01' as DATE) and ocr.deleted_flg=0),0) sum_os_cash_past   , io.in_order_display_no " _
        & "	from in_order io   " _
        & " inner join member m on io.member_id=m.member_id and m.deleted_flg=0 " _
@@ -569,21 +569,21 @@ Public Class SQL
     Public Const SearchDialog_Select_CashReportOsOrder_Filter As String _
        = "select io.in_order_id, io.in_order_nm, io.in_order_dt, m.member_nm, m.member_nm_kn, m.member_nm_s, m.member_nm_kn_s, " _
        & "	coalesce((select sum(ooa.add_os_price) " _
-       & "		from outside_order_add ooa where ooa.os_order_id=oo.os_order_id and ooa.deleted_flg=0),0) sum_add_os_price, " _
+       & "		from outside_order_add ooa where ooa.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) and ooa.deleted_flg=0),0) sum_add_os_price, " _
        & "		coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " _
-       & "		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " _
+       & "		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " _
        & "		and year(ocr.os_cash_dt)={0} and month(ocr.os_cash_dt)={1} and ocr.deleted_flg=0),0) sum_os_cash_cur, " _
        & "	coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " _
-       & "		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " _
+       & "		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " _
        & "		and ocr.os_cash_dt<cast('{0}-{1}-01' as DATE) and ocr.deleted_flg=0),0) sum_os_cash_past, " _
        & "	coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " _
-       & "		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " _
+       & "		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " _
        & "		and ocr.os_cash_dt<date_add(cast('{0}-{1}-01' as DATE), interval 1 month) and ocr.deleted_flg=0),0) sum_os_cash, " _
        & "	(coalesce((select sum(ooa.add_os_price) " _
-       & "		from outside_order_add ooa where ooa.os_order_id=oo.os_order_id and ooa.deleted_flg=0),0)   " _
+       & "		from outside_order_add ooa where ooa.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) and ooa.deleted_flg=0),0)   " _
        & "   - " _
        & "	 coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " _
-       & "		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " _
+       & "		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " _
        & "		and ocr.os_cash_dt<date_add(cast('{0}-{1}-01' as DATE), interval 1 month) and ocr.deleted_flg=0),0)) rest_os_cash   , io.in_order_display_no " _
        & "	from in_order io   " _
        & " inner join member m on io.member_id=m.member_id and m.deleted_flg=0 " _
