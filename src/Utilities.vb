@@ -638,12 +638,12 @@ Public Class Utilities
                         iId = dt.Rows(0)(0) + 1
                     End If
                 End If
-                If objDBM.SelectData(String.Format("SELECT * FROM {0} where member_id<0", tableNameList(table)), dt, da) >= 0 Then
+                If objDBM.SelectData(String.Format("SELECT * FROM {0} where {1}<0", tableNameList(table), idNameList(table)), dt, da) >= 0 Then
                     dr = dt.NewRow
                     dt.Rows.Add(dr)
                     Select Case table
                         Case Tables.Member
-                            dr("MEMBER_NM") = ""
+                            dr("MEMBER_NM") = name
                             dr("MEMBER_NM_KN") = ""
                             dr("POST_CD1_01") = ""
                             dr("POST_CD1_02") = ""
@@ -732,7 +732,7 @@ Public Class Utilities
 
             If table > Tables.Types Then
                 If objDBM.SelectData(String.Format("SELECT max(id) FROM {0} where id<9999", tableNameList(table)), dt, da) >= 0 Then
-                    If dt.Rows.Count = 0 Then
+                    If dt.Rows.Count = 0 OrElse dt.Rows(0).IsNull(0) Then
                         iMax = 1
                     Else
                         iId = dt.Rows(0)(0)
@@ -746,10 +746,10 @@ Public Class Utilities
                     GoTo FUNC_END
                 End If
                 If table = Tables.ExpenseType Then
-                    subSql = ", remarks=''"
+                    subSql = ", remarks"
                 End If
 
-                sql = String.Format("insert into {0} set id={1},nm='{2}'{3}", tableNameList(table), iMax, Replace(name, "'", "''"), subSql)
+                sql = String.Format("insert into {0} (id,nm{3}) values ({1},'{2}'{4})", tableNameList(table), iMax, Replace(name, "'", "''"), subSql, If(subSql.Length > 0, ",''", ""))
                 If objDBM.ExecuteCommand(sql) >= 1 Then
                     intReturn = iMax
                 End If
