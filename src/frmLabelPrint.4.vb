@@ -143,6 +143,8 @@ Partial Public Class frmLabelPrint
             '　色付け
             Call updateListViewItemColor()
         Catch ex As Exception
+            Console.WriteLine("frmLabelPrint: " & "SetData_lsvMemberAll (Exception) {0}", ex.Message)
+            Console.WriteLine("frmLabelPrint: " & "SetData_lsvMemberAll (Exception) {0}", ex.StackTrace)
         End Try
 
         If lsvMemberAll.ListViewCurrentColumn IsNot Nothing Then
@@ -234,6 +236,8 @@ Partial Public Class frmLabelPrint
             '　色付け
             Call updateListGoodsItemColor()
         Catch ex As Exception
+            Console.WriteLine("frmLabelPrint: " & "SetData_lsvGoodsAll (Exception) {0}", ex.Message)
+            Console.WriteLine("frmLabelPrint: " & "SetData_lsvGoodsAll (Exception) {0}", ex.StackTrace)
         End Try
 
         If lsvGoodsAll.ListViewCurrentColumn IsNot Nothing Then
@@ -588,11 +592,12 @@ Partial Public Class frmLabelPrint
         Try
             cntPrintCurrent = -1
             PrintDocument1.DefaultPageSettings.Landscape = False
-            Dim print_preview_dlg As New PrintPreviewDialog()
-            print_preview_dlg.WindowState = FormWindowState.Maximized
-            print_preview_dlg.Document = PrintDocument1
+            Using print_preview_dlg As New PrintPreviewDialog()
+                print_preview_dlg.WindowState = FormWindowState.Maximized
+                print_preview_dlg.Document = PrintDocument1
 
-            print_preview_dlg.ShowDialog()
+                print_preview_dlg.ShowDialog()
+            End Using
         Catch ex As Exception
             Console.WriteLine("frmLabelPrint: " & "printLabelSheet (Exception) {0}", ex.Message)
             Console.WriteLine("frmLabelPrint: " & "printLabelSheet (Exception) {0}", ex.StackTrace)
