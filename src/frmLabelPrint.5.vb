@@ -247,7 +247,7 @@ Partial Public Class frmLabelPrint
             End If
 
             For Each lvi As ListViewItem In listView.Items
-                dataRow = findDataRowFromLvi(lvi, mTypeMode)
+                dataRow = findDataRowFromLvi(lvi, info_type)
                 If dataRow IsNot Nothing AndAlso Not dataRow.IsNull("member_id") Then
                     If dataRow("member_id") = member_id Then
                         listViewItem = lvi
