@@ -105,7 +105,7 @@ Partial Public Class frmLabelPrint
             cntPageCurrent = 0
 
             ' 選択中のラベルも解除する
-            idxSelectLabel = -1
+            selectAddressLabelInPreview(Nothing)
 
             ' 「宛先」にするラベルに対してループ
             For Each lvi In lsvCurrent.Items
@@ -554,7 +554,7 @@ Partial Public Class frmLabelPrint
             lsvSource.SelectedItems.Clear()
 
             ' １つ前のものを選択する。
-            If lviSelect.Index >= 1 Then
+            If Not lviSelect Is Nothing AndAlso lviSelect.Index >= 1 Then
                 lsvSource.SelectItem(lsvSource.Items(lviSelect.Index - 1))
             End If
 
