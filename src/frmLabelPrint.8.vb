@@ -148,6 +148,8 @@ Partial Class frmLabelPrint
                     Exit For
                 End If
             Next
+            mCanvasBmp.Dispose()
+            mAddressLabel.Dispose()
             ' More pages are requested only while the next zero-based page number is below
             ' cntPageAll.
             If (cntPrintCurrent + 1) < cntPageAll Then
@@ -371,6 +373,7 @@ Partial Class frmLabelPrint
         itemFont.Dispose()
         itemBrush.Dispose()
         e.DrawFocusRectangle()
+        If (selectedFont IsNot Nothing AndAlso selectedFont IsNot senderComboBox.Font) Then selectedFont.Dispose()
         selectedFont = New Font(itemFont.FontFamily, itemFont.Size)
     End Sub
     Private Sub setupFontNameComboBox()
