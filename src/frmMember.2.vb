@@ -114,8 +114,8 @@ Partial Public Class frmMember
         End If
         vscrMaster.Visible = (HeightVal > 0)
 
-        ' The width range is measured against the scrollbar's current width, not the form width.
-        Dim WidthVal As Integer = 1004 - hscrMaster.Width
+        ' The width range is measured against the back panel width derived from the form width.
+        Dim WidthVal As Integer = 1004 - (Me.Width - 156)
         If WidthVal > 0 Then
             hscrMaster.Minimum = 0
             hscrMaster.Maximum = WidthVal
@@ -206,9 +206,14 @@ Partial Public Class frmMember
             ' 郵便番号の値を取得
             strPostCode = Set_PostCode(sender.Name)
 
+            ' With a half left empty, Set_PostCode has already asked for the code.
+            If strPostCode = "" Then
+                Exit Sub
+            End If
+
             ' 住所の取得
             If objDBM.SelectData(String.Format( _
-                "SELECT PREFECTURE, CITY, TOWN FROM T_ADDRESS WHERE POST_CODE='{0}'", Replace(strPostCode, "'", "''")), dtbData) Then
+                "SELECT PREFECTURE, CITY, TOWN FROM T_ADDRESS WHERE POST_CODE='{0}'", Replace(strPostCode, "'", "''")), dtbData) AndAlso dtbData.Rows.Count > 0 Then
                 ' Only the first matching row is used. The address is prefecture, city and town
                 ' joined with no separator.
                 strAddress = dtbData.Rows(0).Item("PREFECTURE") & dtbData.Rows(0).Item("CITY") & dtbData.Rows(0).Item("TOWN")
@@ -225,8 +230,9 @@ Partial Public Class frmMember
             End If
 
         Catch ex As Exception
-            ' Errors are only written to the console and no message box is shown.
+            ' Errors are written to the console and shown in a message box.
             Console.WriteLine(ex.Message & vbNewLine & "btnSearchPostCode_Click:")
+            MsgBox("住所データの取得に失敗しました", vbOKOnly, Utilities.SoftwareName)
 
         Finally
             ' The table is disposed whether the lookup succeeded, found nothing or threw.
