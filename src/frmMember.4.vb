@@ -30,11 +30,15 @@ Partial Public Class frmMember
         Try
 
             ' When either half is empty, Set_PostCode has already shown its own message and
-            ' returns "". The lookup still runs after that.
+            ' returns "". The lookup is skipped in that case.
             Dim Post_Code As String = Set_PostCode(button.Name)
 
+            If Post_Code = "" Then
+                Exit Sub
+            End If
+
             ' Single quotes are doubled so a code containing one stays inside the string literal.
-            ' An empty code from Set_PostCode is still sent here as POST_CODE=''.
+            ' An empty code from Set_PostCode never reaches this query.
             If objDBM.SelectData("SELECT PREFECTURE, CITY, TOWN " & _
                                     "FROM T_ADDRESS " & _
                                     "WHERE POST_CODE='" & Post_Code.Replace("'", "''") & "'", dtAddress) Then
@@ -727,16 +731,17 @@ Partial Public Class frmMember
                 ' The row is written back with the not-deleted flag, matching the filter used to
                 ' find it.
                 data.Rows(0).Item("DELETED_FLG") = frmMember.mTypeDelete.TypeNotDelete
-                data.Rows(0).Item("REGISTER_TIME") = Date.Now
                 data.Rows(0).Item("UPDATE_TIME") = Date.Now
 
                 '会員テーブルの更新
 
-                objDBM.DB_Update(data, oda)
+                If objDBM.DB_Update(data, oda) Then
 
-                MsgBox("編集しました", MsgBoxStyle.OkOnly, Utilities.SoftwareName)
+                    MsgBox("編集しました", MsgBoxStyle.OkOnly, Utilities.SoftwareName)
 
-                ret = True
+                    ret = True
+
+                End If
 
             End If
 
@@ -748,6 +753,11 @@ Partial Public Class frmMember
             If Not IsNothing(data) Then
                 data.Dispose()
                 data = Nothing
+            End If
+
+            If Not IsNothing(oda) Then
+                oda.Dispose()
+                oda = Nothing
             End If
         End Try
 

@@ -87,6 +87,7 @@ Public Class FrmMemberTests
     <Fact>
     Public Sub OpenedMemberIsChangedAndSaved()
         AddMember("山田太郎")
+        Dim registered As Date = Rows("SELECT REGISTER_TIME FROM T_MEMBER").Rows(0)(0)
         Open(f.lsvMember, "山田太郎")
         f.txtName.Text = "山田花子"
 
@@ -94,6 +95,7 @@ Public Class FrmMemberTests
 
         Assert.Equal({"山田花子"}, Names(f.lsvMember))
         Assert.Equal({"山田花子"}, Rows("SELECT MEMBER_NM FROM T_MEMBER").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Assert.Equal(registered, Rows("SELECT REGISTER_TIME FROM T_MEMBER").Rows(0)(0))
     End Sub
 
     <Fact>
