@@ -20,12 +20,12 @@ Partial Public Class frmMember
                     id), DT, DA) Then
                 '削除フラグの更新
                 DT.Rows(0)("DELETED_FLG") = mTypeDelete.TypeDoDelete
-                DT.Rows(0)("REGISTER_TIME") = System.DateTime.Now
                 DT.Rows(0)("UPDATE_TIME") = System.DateTime.Now
                 '削除フラグの反映
-                objDBM.DB_Update(DT, DA)
-                MsgBox("削除しました", vbOKOnly, Utilities.SoftwareName)
-                bRet = True
+                If objDBM.DB_Update(DT, DA) Then
+                    MsgBox("削除しました", vbOKOnly, Utilities.SoftwareName)
+                    bRet = True
+                End If
             End If
 
         Catch ex As Exception
@@ -280,11 +280,11 @@ Partial Public Class frmMember
                 DT.Rows(0)("REMARKS2") = txtMemo2_Seal.Text
                 ' Matched rows are already not deleted, so this keeps the flag at that value.
                 DT.Rows(0)("DELETED_FLG") = mTypeDelete.TypeNotDelete
-                DT.Rows(0)("REGISTER_TIME") = System.DateTime.Now
                 DT.Rows(0)("UPDATE_TIME") = System.DateTime.Now
-                objDBM.DB_Update(DT, DA)
-                MsgBox("編集しました", vbOKOnly, Utilities.SoftwareName)
-                bRet = True
+                If objDBM.DB_Update(DT, DA) Then
+                    MsgBox("編集しました", vbOKOnly, Utilities.SoftwareName)
+                    bRet = True
+                End If
             End If
 
         Catch ex As Exception
@@ -316,12 +316,12 @@ Partial Public Class frmMember
                     id), DT, DA) Then
                 '削除フラグの更新
                 DT.Rows(0)("DELETED_FLG") = mTypeDelete.TypeDoDelete
-                DT.Rows(0)("REGISTER_TIME") = System.DateTime.Now
                 DT.Rows(0)("UPDATE_TIME") = System.DateTime.Now
                 '削除フラグの反映
-                objDBM.DB_Update(DT, DA)
-                MsgBox("削除しました", vbOKOnly, Utilities.SoftwareName)
-                bRet = True
+                If objDBM.DB_Update(DT, DA) Then
+                    MsgBox("削除しました", vbOKOnly, Utilities.SoftwareName)
+                    bRet = True
+                End If
             End If
 
         Catch ex As Exception
@@ -387,6 +387,7 @@ Partial Public Class frmMember
         Dim lstRowDataTemp As List(Of String) = Nothing
         Dim lstSyntaxTemp As List(Of String) = Nothing
         Dim csvFileLines As String() = Nothing
+        Dim pendingLine As String = Nothing
 
         Try
             Dim dlg As OpenFileDialog = New OpenFileDialog
@@ -408,6 +409,13 @@ Partial Public Class frmMember
 
             '１行ずつリストに変換
             For Each lineTemp In csvFileLines
+                ' A quoted field may hold a line break, so lines are joined until its quote closes.
+                If pendingLine IsNot Nothing Then lineTemp = pendingLine & vbCrLf & lineTemp
+                pendingLine = Nothing
+                If Me.IsInQuotedField(lineTemp) Then
+                    pendingLine = lineTemp
+                    Continue For
+                End If
                 ' The first line becomes the header list, which is passed with every data row to
                 ' Member_Register_From_Row_Data.
                 If lstSyntaxTemp Is Nothing Then
@@ -452,6 +460,7 @@ Partial Public Class frmMember
         Dim IsInDoubleQuote As Boolean = False
         Dim buffer As StringBuilder = Nothing
         Dim IsAlreadyStartedData As Boolean = False
+        Dim IsQuoteJustClosed As Boolean = False
 
         Try
             RowData = New List(Of String)
@@ -462,13 +471,13 @@ Partial Public Class frmMember
 
             ' Quoted fields are read by a small state machine: a quote that opens a field enters
             ' quoted mode, the next quote leaves it, and a comma ends a field only outside quotes.
-            ' A doubled quote works because the second quote lands outside quoted mode and is
-            ' kept, so "a""b" gives a"b, and "x,y",z gives x,y and z.
+            ' A quote right after a closing quote is kept as one quote and quoted mode resumes,
+            ' so "a""b" gives a"b, and "x,y",z gives x,y and z.
             For Each c As Char In line.ToCharArray
                 If Not IsAlreadyStartedData Then
                     IsAlreadyStartedData = True
 
-                    ' A comma as the first character of a field closes it empty, so ",," gives two
+                    ' A comma as the first character of a field closes it empty, so ",," gives three
                     ' empty fields.
                     If c = "," Then
                         IsAlreadyStartedData = False
@@ -488,26 +497,31 @@ Partial Public Class frmMember
                         'すでにデータの取得が始まってて、ダブルクォートの中にいる場合
                         If c = """" Then
                             IsInDoubleQuote = False
+                            IsQuoteJustClosed = True
                         Else
                             buffer.Append(c)
                         End If
                     Else
                         'すでにデータの取得が始まってて、ダブルクォートの外の場合
-                        If c = "," Then
+                        If c = """" AndAlso IsQuoteJustClosed Then
+                            buffer.Append(c)
+                            IsInDoubleQuote = True
+                        ElseIf c = "," Then
                             IsAlreadyStartedData = False
                             RowData.Add(buffer.ToString)
                             buffer.Clear()
                         Else
                             buffer.Append(c)
                         End If
+                        IsQuoteJustClosed = False
                     End If
 
                 End If
             Next
 
-            ' Only a field already started is flushed here, so a trailing comma adds no empty last
-            ' field: "a," gives one item, while "a,b" gives two.
-            If IsAlreadyStartedData Then
+            ' A started field or a trailing separator comma is flushed here, so "a," gives two
+            ' items, as does "a,b".
+            If IsAlreadyStartedData OrElse line.EndsWith(",") Then
                 IsAlreadyStartedData = False
                 RowData.Add(buffer.ToString)
                 buffer.Clear()
@@ -519,6 +533,27 @@ Partial Public Class frmMember
 
         Return RowData
 
+    End Function
+
+    'テキストの末尾がダブルクォートで囲まれたフィールドの途中かどうか
+    Private Function IsInQuotedField(ByVal text As String) As Boolean
+        Dim inQuote As Boolean = False
+        Dim quoted As Boolean = False
+        Dim atStart As Boolean = True
+
+        For Each c As Char In text
+            If atStart Then
+                atStart = (c = ","c)
+                quoted = (c = """"c)
+                inQuote = quoted
+            ElseIf quoted AndAlso c = """"c Then
+                inQuote = Not inQuote
+            ElseIf c = ","c AndAlso Not inQuote Then
+                atStart = True
+            End If
+        Next
+
+        Return inQuote
     End Function
 
 End Class

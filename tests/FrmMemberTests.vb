@@ -147,19 +147,21 @@ Public Class FrmMemberTests
         Dim csv As String = Path.Combine(Path.GetTempPath(), "FrmMemberTests_" & Guid.NewGuid().ToString("N") & ".csv")
         File.WriteAllLines(csv, {"名前,電子メール アドレス,自宅の郵便番号,自宅の都道府県,自宅の市区町村,自宅の番地,国または地域,自宅電話番号,携帯電話,メモ",
                                  "鈴木一郎,ichiro@example.jp,100-0001,東京都,千代田区,1-2-3,日本,03-1111-2222,,同僚",
-                                 """佐藤, 花子"",,060-0001,北海道,札幌市,4-5,日本,,080-3333-4444,"})
+                                 """佐藤, 花子"",,060-0001,北海道,札幌市,4-5,日本,,080-3333-4444,",
+                                 """山本 """"ヤマ"""", 次郎"",,,,,,,,,""一行目", "二行目"""})
         Try
             Assert.Equal({"インポートに成功しました"}, Answering(Sub() f.btnImport.PerformClick(), csv, DialogResult.OK))
         Finally
             File.Delete(csv)
         End Try
 
-        Assert.Equal({"佐藤, 花子", "鈴木一郎"}, Names(f.lsvMember).OrderBy(Function(n) n))
+        Assert.Equal({"佐藤, 花子", "山本 ""ヤマ"", 次郎", "鈴木一郎"}, Names(f.lsvMember).OrderBy(Function(n) n))
         Dim members = Rows("SELECT * FROM T_MEMBER ORDER BY MEMBER_ID").Rows
         Assert.Equal({"100", "0001", "東京都 千代田区", "1-2-3", "03-1111-2222", "ichiro@example.jp", "同僚"}, {"POST_CD1_01", "POST_CD1_02", "ADR_CITY1", "ADR_NUMBER1", "TEL1", "EMAIL1", "REMARKS1"}.Select(Function(c) CStr(members(0)(c))))
         Assert.Equal({1L, 99L, 1L}, {"TEL_TYPE1", "TEL_TYPE2", "EMAIL_TYPE1"}.Select(Function(c) CLng(members(0)(c))))
         Assert.Equal({99L, 2L, 99L}, {"TEL_TYPE1", "TEL_TYPE2", "EMAIL_TYPE1"}.Select(Function(c) CLng(members(1)(c))))
         Assert.Equal("080-3333-4444", members(1)("TEL2"))
+        Assert.Equal("一行目" & vbCrLf & "二行目", members(2)("REMARKS1"))
     End Sub
 
     <Fact>
