@@ -63,16 +63,16 @@ Partial Public Class frmSearch
                 Me.Top = location.Y - 100
                 Dim rec As Rectangle = Screen.GetWorkingArea(location)
                 ' First the form is shifted up so its bottom fits the working area, then its top
-                ' is pinned at 0. Only after that is the height shrunk, if the form is still too
-                ' tall.
-                If Me.Bottom > rec.Height Then
-                    Me.Top = Me.Top - (Me.Bottom - rec.Height)
+                ' is pinned at the working area's top. Only after that is the height shrunk, if
+                ' the form is still too tall.
+                If Me.Bottom > rec.Bottom Then
+                    Me.Top = Me.Top - (Me.Bottom - rec.Bottom)
                 End If
-                If Me.Top < 0 Then
-                    Me.Top = 0
+                If Me.Top < rec.Top Then
+                    Me.Top = rec.Top
                 End If
-                If Me.Bottom > rec.Height Then
-                    Me.Height = Me.Height - (Me.Bottom - rec.Height)
+                If Me.Bottom > rec.Bottom Then
+                    Me.Height = Me.Height - (Me.Bottom - rec.Bottom)
                 End If
             End With
         End If
