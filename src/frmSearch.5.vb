@@ -221,11 +221,11 @@ Partial Public Class frmSearch
                 "FROM material m " & _
                 "LEFT OUTER JOIN material_type mat ON m.material_type_id=mat.id " & _
                 "INNER JOIN unit ut ON m.material_unit_id=ut.id " & _
-                "WHERE deleted_flg=0 " & _
+                "WHERE deleted_flg=0 %%__CONDITIONS__%% " & _
                 "ORDER BY mat.id, m.material_id"
         gDisplayRowNames.AddRange(New String() {"ID", "材料名", "材料区分", "単位", "原価", "登録日"})
         gDisplayRowWidths.AddRange(New Integer() {40, 140, 70, 50, 50, 110})
-        gDisplayRowIndices.AddRange(New Integer() {0, 3, 2, 5, 6, 7})
+        gDisplayRowIndices.AddRange(New Integer() {0, 3, 2, 5, 6, 8})
         AddCondition_ComboBox_with_SQL("材料区分", "m.material_type_id", "select id, nm from material_type order by id", Nothing)
         AddCondition_NumberInterval("原価", "m.material_cost", 0L, 9999999L)
         AddCondition_DateInterval("登録日", "date(m.register_time)", New Date(1990, 1, 1), Date.Today)
