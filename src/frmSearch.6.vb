@@ -91,7 +91,7 @@ Partial Public Class frmSearch
         Me.AddCondition_KanaFirst("請求先名", "m.member_nm_kn", Nothing)
         Me.AddCondition_DateInterval("請求日", "b.bill_dt", New Date(1990, 1, 1), Date.Today)
         Me.AddCondition_DateInterval("対象締日", "b.bill_close_dt", New Date(1990, 1, 1), Date.Today)
-        Me.AddCondition_NumberInterval("請求金額", "(b.pre_bill - b.pre_receive + b.sales + (case when B.tax is null then 0 else b.tax end))", 0L, 9999999999L)
+        Me.AddCondition_NumberInterval("請求金額", "(b.pre_bill - b.pre_receive + b.sales + (case when b.tax is null then 0 else b.tax end))", 0L, 9999999999L)
         Me.AddCondition_FreeWords("フリーワード",
                                   New String() {"m.member_nm", "m.member_nm_kn", "b.bill_no", "b.remarks"}, Nothing)
     End Sub
@@ -120,7 +120,7 @@ Partial Public Class frmSearch
         Me.AddCondition_KanaFirst("請求先名", "m.member_nm_kn", Nothing)
         Me.AddCondition_DateInterval("請求日", "b.bill_dt", New Date(1990, 1, 1), Date.Today)
         Me.AddCondition_DateInterval("対象締日", "b.bill_close_dt", New Date(1990, 1, 1), Date.Today)
-        Me.AddCondition_NumberInterval("請求金額", "(b.pre_bill - b.pre_receive + b.sales + (case when B.tax is null then 0 else b.tax end))", 0L, 9999999999L)
+        Me.AddCondition_NumberInterval("請求金額", "(b.pre_bill - b.pre_receive + b.sales + (case when b.tax is null then 0 else b.tax end))", 0L, 9999999999L)
         Me.AddCondition_FreeWords("フリーワード",
                                   New String() {"m.member_nm", "m.member_nm_kn", "b.bill_no", "b.remarks"}, Nothing)
     End Sub
@@ -201,7 +201,7 @@ Partial Public Class frmSearch
         Me.gDisplayRowNames.AddRange(New String() {"ID", "工事No", "工事名", "区分", "得意先名", "外注先",
                                                    "契約日", "担当者", "備考"})
         Me.gDisplayRowWidths.AddRange(New Int32() {0, 60, 140, 50, 100, 100, 110, 80, 100})
-        Me.gDisplayRowIndices.AddRange(New Int32() {0, 12, 3, 2, 4, 7, 5, 6, 11})
+        Me.gDisplayRowIndices.AddRange(New Int32() {0, 21, 5, 2, 6, 13, 8, 9, 20})
         Me.AddCondition_FreeWords("工事No", New String() {"io.in_order_display_no"}, Nothing)
         Me.AddCondition_ComboBox_with_SQL("区分", "io.work_type_id", "select id, nm from work_type order by id", Nothing)
         ' The CASE yields '外注工事' when at least one live outside_order row exists, else '本体工事'.
@@ -261,7 +261,7 @@ Partial Public Class frmSearch
         Me.gDisplayRowNames.AddRange(
             New String() {"ID", "名前ふりがな", "名前", "区分", "組織", "業種・職種", "登録日", "備考"})
         Me.gDisplayRowWidths.AddRange(New Int32() {0, 60, 140, 50, 50, 80, 110, 100})
-        Me.gDisplayRowIndices.AddRange(New Int32() {0, 10, 1, 3, 5, 7, 8, 9})
+        Me.gDisplayRowIndices.AddRange(New Int32() {0, 11, 1, 3, 5, 7, 8, 9})
         Me.AddCondition_KanaFirst("名前(頭文字)", "m.member_nm_kn", Nothing)
         Me.AddCondition_FreeWords("名前",
                                   New String() {"m.member_nm", "m.member_nm_kn", "m.member_nm_s", "m.member_nm_kn_s"}, Nothing)
@@ -297,7 +297,7 @@ Partial Public Class frmSearch
         Me.gDisplayRowIndices.Clear()
         Me.gDisplayRowNames.AddRange(New String() {"ID", "材料名", "登録日", "分類", "単位", "仕入単価", "備考"})
         Me.gDisplayRowWidths.AddRange(New Int32() {40, 120, 80, 70, 50, 50, 100})
-        Me.gDisplayRowIndices.AddRange(New Int32() {0, 1, 18, 7, 3, 5, 6, 17})
+        Me.gDisplayRowIndices.AddRange(New Int32() {0, 1, 18, 3, 5, 6, 17})
 
         Me.AddCondition_FreeWords("材料名", New String() {"m.material_nm"}, Nothing)
         Me.AddCondition_DateInterval("登録日", "date(m.register_time)", New Date(1990, 1, 1), Date.Today)
