@@ -119,8 +119,8 @@ Partial Public Class frmSearch
  70, 70, 70, 70, 70, 70, 70, 70, 70, _
  80 })
 		Me.gDisplayRowIndices.AddRange({ _
- 3, 4, 5, 6, 7, 11, 8, 9, 12, _
- 10})
+ 3, 4, 5, 6, 7, 12, 8, 9, 13, _
+ 11})
 
 		'追加検索条件の設定
 		AddCondition_DateInterval("請求日", "bill_dt", #1/1/1990#, Date.Today)
@@ -146,13 +146,13 @@ Partial Public Class frmSearch
 
 		' settle_date is the first settle_day on or after sales_dt. With settle_day 20, a sale on
 		' 2024-03-15 settles on 2024-03-20, and a sale on 2024-03-25 settles on 2024-04-20. When
-		' settle_day is past the day reached by the month-end expression, that month-end date is
-		' used instead.
+		' settle_day is past the last day of the sale's month, that month-end date is used
+		' instead.
 		Me.gButtonControl = positionBaseControl
 
 		'取得するSQL
 		Me.gSQL = String.Format("select io.in_order_id, io.in_order_nm, s.sales_dt, s.material_id, m.material_nm, sum(s.count) sum_count, u.nm unit_nm, " & vbTab & _
-	"(case when {1}<=day(s.sales_dt - interval day(s.sales_dt) day + interval 1 month) " & vbTab & _
+	"(case when {1}<=day(last_day(s.sales_dt)) " & vbTab & _
 	" then (case when day(s.sales_dt)<={1} " & vbTab & vbTab & _
 	"then (s.sales_dt - interval (day(s.sales_dt)-{1}) day) " & vbTab & vbTab & _
 	"else (s.sales_dt - interval (day(s.sales_dt)-{1}) day + interval 1 month) " & vbTab & vbTab & _
@@ -202,8 +202,8 @@ Partial Public Class frmSearch
 		Me.gDisplayResult = False	'決定ボタンを表示
 
 		' Used quantities are summed per material and planned rows are taken one by one. The two
-		' sets are combined with UNION, which drops identical rows, so plan rows with the same
-		' material and count are counted once.
+		' sets are combined with UNION ALL, which keeps identical rows, so plan rows with the same
+		' material and count are each counted.
 		Me.gButtonControl = positionBaseControl
 
 		'取得するSQL
@@ -212,7 +212,7 @@ Partial Public Class frmSearch
 	"from in_order io " & vbTab & _
 	"inner join" & vbTab & vbTab & _
 	"((select in_order_id, material_id, sum(count) used_count, 0 plan_count from sales where in_order_id={0} and deleted_flg=0 group by material_id)" & vbTab & vbTab & vbTab & _
-	"union" & vbTab & vbTab & _
+	"union all" & vbTab & vbTab & _
 	"(select in_order_id, material_id, 0 used_count, count plan_count from sales_plan where in_order_id={0} and deleted_flg=0)) t " & vbTab & vbTab & vbTab & _
 	"on io.in_order_id=t.in_order_id " & vbTab & _
 	"inner join material m on t.material_id=m.material_id " & vbTab & _
@@ -324,8 +324,8 @@ Partial Public Class frmSearch
 		  0, 54, 80, 100, 100, 74, 74, 40, 74, 70, 70, 70, 70, 70, 60, _
 		  70, 74, 86, 74, 60, 74, 74, 84, 74, 74, 84})
 		Me.gDisplayRowIndices.AddRange({ _
-			0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, _
-			15, 16, 17, 18, 19, 20, 21, 22, 23, 24, 25})
+			0, 2, 1, 3, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, _
+			16, 17, 18, 19, 20, 21, 22, 23, 24, 25, 26})
 
 		'追加検索条件の設定
 		AddCondition_FreeWords("工事No", {"in_order_display_no"}, Nothing)
