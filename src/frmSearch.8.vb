@@ -9,8 +9,8 @@ Partial Public Class frmSearch
     ''' takes orders with at least one, so an order lands in only one of the two lists. Labour,
     ''' material and expense totals come from daily_report subqueries grouped per order. Each of
     ''' these joins at most one row, so the sum over in_order_add is not multiplied. An order with
-    ''' no matching daily_report rows gets NULL in those columns and in the cost and profit figures
-    ''' built from them. Example: ordered 1,000,000 with costs of 750,000 gives gross_profit 250,000
+    ''' no matching daily_report rows gets NULL in those columns, which the cost and profit figures
+    ''' built from them count as 0. Example: ordered 1,000,000 with costs of 750,000 gives gross_profit 250,000
     ''' and gross_profit_ratio 100*(1-0.75) = 25. The SQL passes through String.Format, so any
     ''' literal brace added to it must be doubled. The %%__CONDITIONS__%% marker sits in HAVING,
     ''' after the always-true 1=1, so conditions put there can name select aliases such as
@@ -33,9 +33,9 @@ Partial Public Class frmSearch
                 " m.member_nm, m.member_nm_kn, m.member_nm_s, m.member_nm_kn_s," & _
                 " 	sum(ioa.add_in_price) sum_add_price, dw.sum_worker, dm.sum_material_cost, de.sum_expense, " & _
                 " 	sum(ioa.add_in_price)/dw.sum_worker price_a_worker, dw.sum_work_cost, " & _
-                " 	(dw.sum_work_cost + dm.sum_material_cost + de.sum_expense) sum_cost,  " & _
-                " 	(sum(ioa.add_in_price)-(dw.sum_work_cost + dm.sum_material_cost + de.sum_expense)) gross_profit,  " & _
-                " 	(100*(1-(dw.sum_work_cost + dm.sum_material_cost + de.sum_expense)/sum(ioa.add_in_price))) gross_profit_ratio," & _
+                " 	(coalesce(dw.sum_work_cost,0) + coalesce(dm.sum_material_cost,0) + coalesce(de.sum_expense,0)) sum_cost,  " & _
+                " 	(sum(ioa.add_in_price)-(coalesce(dw.sum_work_cost,0) + coalesce(dm.sum_material_cost,0) + coalesce(de.sum_expense,0))) gross_profit,  " & _
+                " 	(100*(1-(coalesce(dw.sum_work_cost,0) + coalesce(dm.sum_material_cost,0) + coalesce(de.sum_expense,0))/sum(ioa.add_in_price))) gross_profit_ratio," & _
                 " io.in_order_display_no " & _
                 " 	from in_order io " & _
                 " 	inner join member m on io.member_id=m.member_id and m.deleted_flg=0 " & _
@@ -99,7 +99,7 @@ Partial Public Class frmSearch
     ''' yields one row per outside order and would otherwise multiply them before the final group
     ''' by. Example: ordered 2,000,000, subcontracted 1,500,000 and material profit 100,000 give
     ''' gross_profit 500,000, ratio 25, gross_profit_inc_mat 600,000 and ratio_inc_mat 30. With no
-    ''' sales row, sum_profit is NULL, and so are both _inc_mat columns.
+    ''' sales row, sum_profit is NULL, and both _inc_mat columns count it as 0.
     ''' </summary>
     Sub SetForSubContractReportEx(ByVal positionBaseControl As Control)
         Me.Text = "下請工事台帳検索"
@@ -118,8 +118,8 @@ Partial Public Class frmSearch
                             " m.member_nm, m.member_nm_kn, m.member_nm_s, m.member_nm_kn_s," & _
                             " ios.sum_add_price_in, oos.sum_add_price_os, s.sum_profit, (ios.sum_add_price_in - oos.sum_add_price_os) gross_profit," & _
                             " (100*((ios.sum_add_price_in - oos.sum_add_price_os) / ios.sum_add_price_in)) gross_profit_ratio," & _
-                            " (ios.sum_add_price_in - oos.sum_add_price_os + s.sum_profit) gross_profit_inc_mat," & _
-                            " (100*((ios.sum_add_price_in - oos.sum_add_price_os + s.sum_profit) / ios.sum_add_price_in)) gross_profit_ratio_inc_mat," & _
+                            " (ios.sum_add_price_in - oos.sum_add_price_os + coalesce(s.sum_profit,0)) gross_profit_inc_mat," & _
+                            " (100*((ios.sum_add_price_in - oos.sum_add_price_os + coalesce(s.sum_profit,0)) / ios.sum_add_price_in)) gross_profit_ratio_inc_mat," & _
                             " io.in_order_display_no " & _
                             " from in_order io" & _
                             " inner join outside_order oo on io.in_order_id=oo.in_order_id and oo.deleted_flg=0" & _
@@ -182,8 +182,8 @@ Partial Public Class frmSearch
     ''' rows dated in March of that year and the _past columns sum rows before the 1st of March, so
     ''' past plus cur is the total through March. Incoming cash is counted as in minus out and
     ''' outgoing cash as out minus in, so both are positive when money moves the usual way. The
-    ''' outside-order columns correlate on the left-joined oo. For an order without an outside
-    ''' order, oo is NULL, nothing matches and coalesce yields 0. Every sum is wrapped in coalesce,
+    ''' outside-order columns sum over every live outside order of the order. For an order without
+    ''' an outside order, nothing matches and coalesce yields 0. Every sum is wrapped in coalesce,
     ''' so orders with no rows show 0 rather than NULL.
     ''' </summary>
     Sub SetForCashReportAllEx(ByVal positionBaseControl As Control, ByVal target_year As Integer, ByVal target_month As Integer)
@@ -209,12 +209,12 @@ Partial Public Class frmSearch
                 " 		from in_cash_report icr where icr.in_order_id=io.in_order_id " & _
                 " 		and icr.in_cash_dt<cast('{0}-{1}-01' as DATE) and icr.deleted_flg=0),0) sum_in_cash_past, " & _
                 " 	coalesce((select sum(ooa.add_os_price) " & _
-                " 		from outside_order_add ooa where ooa.os_order_id=oo.os_order_id and ooa.deleted_flg=0),0) sum_add_os_price, " & _
+                " 		from outside_order_add ooa where ooa.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) and ooa.deleted_flg=0),0) sum_add_os_price, " & _
                 " 		coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " & _
-                " 		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " & _
+                " 		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " & _
                 " 		and year(ocr.os_cash_dt)={0} and month(ocr.os_cash_dt)={1} and ocr.deleted_flg=0),0) sum_os_cash_cur, " & _
                 " 	coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " & _
-                " 		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " & _
+                " 		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " & _
                 " 		and ocr.os_cash_dt<cast('{0}-{1}-01' as DATE) and ocr.deleted_flg=0),0) sum_os_cash_past   , io.in_order_display_no " & _
                 " 	from in_order io    inner join member m on io.member_id=m.member_id and m.deleted_flg=0 " & _
                 " 	left outer join outside_order oo on io.in_order_id=oo.in_order_id and oo.deleted_flg=0 " & _
@@ -326,7 +326,7 @@ Partial Public Class frmSearch
     ''' <summary>
     ''' Mirrors SetForCashReportInOrderEx for outside orders. rest_os_cash = sum_add_os_price -
     ''' sum_os_cash, so 800,000 contracted and 500,000 paid through the month leaves 300,000. Every
-    ''' sum correlates on the left-joined oo, so an order without an outside order shows 0
+    ''' sum covers every live outside order of the order, so an order without an outside order shows 0
     ''' throughout.
     ''' </summary>
     Sub SetForCashReportOsOrderEx(ByVal positionBaseControl As Control, ByVal target_year As Integer, ByVal target_month As Integer)
@@ -344,21 +344,21 @@ Partial Public Class frmSearch
         'メインSQLの生成
         gSQL = String.Format("select io.in_order_id, io.in_order_nm, io.in_order_dt, m.member_nm, m.member_nm_kn, m.member_nm_s, m.member_nm_kn_s, " & _
                 " 	coalesce((select sum(ooa.add_os_price) " & _
-                " 		from outside_order_add ooa where ooa.os_order_id=oo.os_order_id and ooa.deleted_flg=0),0) sum_add_os_price, " & _
+                " 		from outside_order_add ooa where ooa.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) and ooa.deleted_flg=0),0) sum_add_os_price, " & _
                 " 		coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " & _
-                " 		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " & _
+                " 		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " & _
                 " 		and year(ocr.os_cash_dt)={0} and month(ocr.os_cash_dt)={1} and ocr.deleted_flg=0),0) sum_os_cash_cur, " & _
                 " 	coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " & _
-                " 		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " & _
+                " 		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " & _
                 " 		and ocr.os_cash_dt<cast('{0}-{1}-01' as DATE) and ocr.deleted_flg=0),0) sum_os_cash_past, " & _
                 " 	coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " & _
-                " 		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " & _
+                " 		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " & _
                 " 		and ocr.os_cash_dt<date_add(cast('{0}-{1}-01' as DATE), interval 1 month) and ocr.deleted_flg=0),0) sum_os_cash, " & _
                 " 	(coalesce((select sum(ooa.add_os_price) " & _
-                " 		from outside_order_add ooa where ooa.os_order_id=oo.os_order_id and ooa.deleted_flg=0),0) " & _
+                " 		from outside_order_add ooa where ooa.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) and ooa.deleted_flg=0),0) " & _
                 "      - " & _
                 " 	 coalesce((select sum(ocr.os_cash_out_price - ocr.os_cash_in_price) " & _
-                " 		from outside_cash_report ocr where ocr.os_order_id=oo.os_order_id " & _
+                " 		from outside_cash_report ocr where ocr.os_order_id in (select oo2.os_order_id from outside_order oo2 where oo2.in_order_id=io.in_order_id and oo2.deleted_flg=0) " & _
                 " 		and ocr.os_cash_dt<date_add(cast('{0}-{1}-01' as DATE), interval 1 month) and ocr.deleted_flg=0),0)) rest_os_cash   , io.in_order_display_no " & _
                 " 	from in_order io    inner join member m on io.member_id=m.member_id and m.deleted_flg=0 " & _
                 " 	left outer join outside_order oo on io.in_order_id=oo.in_order_id and oo.deleted_flg=0 " & _
