@@ -208,10 +208,10 @@ Partial Public Class frmSearch
             New String() {"作業日", "工事No", "工事名", "得意先名", "作業員名", "作業数", "作業人工", "労務費", "経費", "合計"})
         Me.gDisplayRowWidths.AddRange( _
             New Integer() {70, 60, 80, 80, 80, 60, 60, 70, 70, 80})
-        ' Positions in the select list. 0 is dailyreport_dt rather than dailyreport_date, 19 is
+        ' Positions in the select list. 13 is dailyreport_date, 19 is
         ' in_order_display_no, and 14 to 18 are the sums.
         Me.gDisplayRowIndices.AddRange( _
-            New Integer() {0, 19, 2, 5, 9, 16, 17, 14, 15, 18})
+            New Integer() {13, 19, 2, 5, 9, 16, 17, 14, 15, 18})
 
         '作業日
         Me.AddCondition_DateInterval("作業日", "dr.dailyreport_dt", New DateTime(1990, 1, 1), DateTime.Today)
@@ -432,7 +432,7 @@ Partial Public Class frmSearch
                     If objKey Is Nothing AndAlso row.IsNull(column) Then
                         'どちらもNULLの場合
                         dtData.ImportRow(row)
-                    ElseIf Not row.IsNull(column) AndAlso row.Item(column) = objKey Then
+                    ElseIf objKey IsNot Nothing AndAlso Not row.IsNull(column) AndAlso row.Item(column) = objKey Then
                         dtData.ImportRow(row)
                     End If
                 Next
