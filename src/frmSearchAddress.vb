@@ -132,16 +132,16 @@ Public Class frmSearchAddress
 
                 Dim scrRect As Rectangle = Screen.GetWorkingArea(pt)
 
-                If (Me.Bottom > scrRect.Height) Then
-                    Me.Top = Me.Top - (Me.Bottom - scrRect.Height)
+                If (Me.Bottom > scrRect.Bottom) Then
+                    Me.Top = Me.Top - (Me.Bottom - scrRect.Bottom)
                 End If
                 ' If the form is taller than the working area it is pinned to the top and then
                 ' shortened below.
-                If (Me.Top < 0) Then
-                    Me.Top = 0
+                If (Me.Top < scrRect.Top) Then
+                    Me.Top = scrRect.Top
                 End If
-                If (Me.Bottom > scrRect.Height) Then
-                    Me.Height = Me.Height - (Me.Bottom - scrRect.Height)
+                If (Me.Bottom > scrRect.Bottom) Then
+                    Me.Height = Me.Height - (Me.Bottom - scrRect.Bottom)
                 End If
             End If
         Catch ex As Exception
@@ -271,9 +271,7 @@ Public Class frmSearchAddress
                 End If
             Next
             ' Select stays disabled when the city has no listed towns.
-            If (lsvResult.Items.Count > 0) Then
-                btnSelect1.Enabled = True
-            End If
+            btnSelect1.Enabled = (lsvResult.Items.Count > 0)
         Catch ex As Exception
             Console.WriteLine("frmSearchAddress: setupTowns (Exception) {0}", ex.Message)
             Console.WriteLine("frmSearchAddress: setupTowns (Exception) {0}", ex.StackTrace)
