@@ -56,6 +56,10 @@ Partial Public Class frmSetupPaper
         Catch ex As Exception
             Console.WriteLine(ex.StackTrace)
             Console.WriteLine(ex.Message)
+        Finally
+            If Not db Is Nothing Then
+                db.DBClose()
+            End If
         End Try
 
         Return result
