@@ -70,10 +70,9 @@ Partial Public Class frmSetupPaper
 
             Dim firstLine As Boolean = False
 
-            ' The preview is always laid out on a 210 x 297 mm (A4 portrait) sheet, independent of
-            ' gPaperWidth and gPaperHeight.
-            paperWidth = 210 ' mm
-            paperLength = 297  ' mm
+            ' The preview is laid out on the selected sheet, gPaperWidth x gPaperHeight.
+            paperWidth = gPaperWidth ' mm
+            paperLength = gPaperHeight  ' mm
 
             paperMarginTop = 21.2
             paperMarginLeft = 18.6
@@ -147,11 +146,11 @@ Partial Public Class frmSetupPaper
             bottom = Math.Floor(scaleToApply * paperMarginBottom)
 
 
-            ' A margin that rounds to 0 px or less becomes -1 and reserves no pixel; a visible
+            ' A margin that rounds to 0 px or less becomes 0 and reserves no pixel; a visible
             ' margin reserves one extra pixel for the label outline next to it.
             If (left <= 0) Then
 
-                left = -1
+                left = 0
             Else
                 sheetWidthPx += 1
 
@@ -159,7 +158,7 @@ Partial Public Class frmSetupPaper
 
             If (top <= 0) Then
 
-                top = -1
+                top = 0
             Else
                 sheetHeightPx += 1
 
@@ -167,7 +166,7 @@ Partial Public Class frmSetupPaper
 
             If (right <= 0) Then
 
-                right = -1
+                right = 0
             Else
                 sheetWidthPx += 1
 
@@ -175,7 +174,7 @@ Partial Public Class frmSetupPaper
 
             If (bottom <= 0) Then
 
-                bottom = -1
+                bottom = 0
             Else
 
                 sheetHeightPx += 1
@@ -188,10 +187,10 @@ Partial Public Class frmSetupPaper
             labelWidthPx = displayWidth - 0 - (left + right + horizontalSpace * (labelCountHorizontal - 1)) - sheetWidthPx
             labelLengthPx = displayLength - 0 - (top + bottom + verticalSpace * (labelCountVertical - 1)) - sheetHeightPx
 
-            ' Assigning the Double quotient to an Integer rounds to nearest even instead of
-            ' truncating. Example: 173 / 2 = 86.5 gives 86, while 175 / 2 = 87.5 gives 88.
-            labelWidthU = labelWidthPx / labelCountHorizontal
-            labelLengthU = labelLengthPx / labelCountVertical
+            ' Integer division truncates, so the labels never exceed the available space.
+            ' Example: 173 \ 2 gives 86, and 175 \ 2 gives 87.
+            labelWidthU = labelWidthPx \ labelCountHorizontal
+            labelLengthU = labelLengthPx \ labelCountVertical
 
             remainingWidth = labelWidthPx Mod labelCountHorizontal
             remainingLength = labelLengthPx Mod labelCountVertical
@@ -205,7 +204,9 @@ Partial Public Class frmSetupPaper
 
             'if no label is selected
             If (gNotSelected = True) Then
-                e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(245, 245, 245)), 1, 1, pctPreview.Width - 3, pctPreview.Height - 3)
+                Using backBrush As New SolidBrush(Color.FromArgb(245, 245, 245))
+                    e.Graphics.FillRectangle(backBrush, 1, 1, pctPreview.Width - 3, pctPreview.Height - 3)
+                End Using
                 Exit Sub
             End If
 
@@ -269,25 +270,28 @@ Partial Public Class frmSetupPaper
                     If firstLine = True Then
                         Dim rect As Rectangle
                         ' The highlight brushes are built from a rectangle as wide as the left
-                        ' margin.
-                        rect = New Rectangle(0, 0, left, pctPreview.Height)
+                        ' margin, and at least one pixel wide.
+                        rect = New Rectangle(0, 0, Math.Max(1, left), pctPreview.Height)
 
                         brush = New LinearGradientBrush(rect, Color.FromArgb(248, 202, 1), Color.FromArgb(255, 248, 121), LinearGradientMode.Vertical)
                     Else
                         Dim rect As Rectangle
-                        rect = New Rectangle(0, 0, left, pctPreview.Height)
+                        rect = New Rectangle(0, 0, Math.Max(1, left), pctPreview.Height)
 
                         brush = New LinearGradientBrush(rect, Color.FromArgb(248, 202, 1), Color.FromArgb(248, 202, 1), LinearGradientMode.Vertical)
 
                     End If
 
                     e.Graphics.FillRectangle(brush, 0, 1, left, pctPreview.Height - 2)
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 2), 0 + 2, 1, 0 + 2, pctPreview.Height - 1)
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 2), left, 1, left, pctPreview.Height - 1)
+                    Using borderPen As New Pen(Color.FromArgb(248, 202, 1), 2), edgePen As New Pen(Color.FromArgb(248, 202, 1), 3)
+                        e.Graphics.DrawLine(borderPen, 0 + 2, 1, 0 + 2, pctPreview.Height - 1)
+                        e.Graphics.DrawLine(borderPen, left, 1, left, pctPreview.Height - 1)
 
 
-                    e.Graphics.FillRectangle(brush, labelRight, 1, pctPreview.Width - 1, pctPreview.Height - 2)
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 3), pctPreview.Width - 2, 1, pctPreview.Width - 2, pctPreview.Height - 1)
+                        e.Graphics.FillRectangle(brush, labelRight, 1, pctPreview.Width - 1, pctPreview.Height - 2)
+                        e.Graphics.DrawLine(edgePen, pctPreview.Width - 2, 1, pctPreview.Width - 2, pctPreview.Height - 1)
+                    End Using
+                    brush.Dispose()
 
                 Case mTypeVariable.TypeTop
                     If firstLine = True Then
@@ -304,11 +308,14 @@ Partial Public Class frmSetupPaper
                     End If
 
                     e.Graphics.FillRectangle(brush, 1, 0, pctPreview.Width - 2, top)
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 2), 1, 0 + 2, pctPreview.Width - 1, 0 + 2)
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 2), 1, top, pctPreview.Width - 1, top)
+                    Using borderPen As New Pen(Color.FromArgb(248, 202, 1), 2), edgePen As New Pen(Color.FromArgb(248, 202, 1), 3)
+                        e.Graphics.DrawLine(borderPen, 1, 0 + 2, pctPreview.Width - 1, 0 + 2)
+                        e.Graphics.DrawLine(borderPen, 1, top, pctPreview.Width - 1, top)
 
-                    e.Graphics.FillRectangle(brush, 1, labelBottom - 0, pctPreview.Width - 2, pctPreview.Height - 1)
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(248, 202, 1)), 3), 1, pctPreview.Height - 2 - 0, pctPreview.Width - 1, pctPreview.Height - 2 - 0)
+                        e.Graphics.FillRectangle(brush, 1, labelBottom - 0, pctPreview.Width - 2, pctPreview.Height - 1)
+                        e.Graphics.DrawLine(edgePen, 1, pctPreview.Height - 2 - 0, pctPreview.Width - 1, pctPreview.Height - 2 - 0)
+                    End Using
+                    brush.Dispose()
 
                 Case mTypeVariable.TypeVertical
                     labelTop = top + labelLengthU
@@ -334,8 +341,11 @@ Partial Public Class frmSetupPaper
                         End If
 
                         e.Graphics.FillRectangle(brush, 1, labelTop, pctPreview.Width - 2, Math.Max(1, verticalSpace))
-                        e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(164, 138, 212)), 4), 1, ((labelTop) - 1) + 2, pctPreview.Width - 1, ((labelTop) - 1) + 2)
-                        e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(164, 138, 212)), 4), 1, labelTop + 1 + verticalSpace, pctPreview.Width - 1, labelTop + 1 + verticalSpace)
+                        Using linePen As New Pen(Color.FromArgb(164, 138, 212), 4)
+                            e.Graphics.DrawLine(linePen, 1, ((labelTop) - 1) + 2, pctPreview.Width - 1, ((labelTop) - 1) + 2)
+                            e.Graphics.DrawLine(linePen, 1, labelTop + 1 + verticalSpace, pctPreview.Width - 1, labelTop + 1 + verticalSpace)
+                        End Using
+                        brush.Dispose()
 
 
                         labelTop = labelTop + (yHelper + verticalSpace)
@@ -362,8 +372,11 @@ Partial Public Class frmSetupPaper
                         End If
 
                         e.Graphics.FillRectangle(brush, labelLeft, 1, Math.Max(1, horizontalSpace), pctPreview.Height - 2)
-                        e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(164, 138, 212)), 4), (labelLeft) - 1 + 2, 1, ((labelLeft) - 1) + 2, pctPreview.Height - 1)
-                        e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(164, 138, 212)), 4), labelLeft + 1 + horizontalSpace, 1, labelLeft + 1 + horizontalSpace, pctPreview.Height - 1)
+                        Using linePen As New Pen(Color.FromArgb(164, 138, 212), 4)
+                            e.Graphics.DrawLine(linePen, (labelLeft) - 1 + 2, 1, ((labelLeft) - 1) + 2, pctPreview.Height - 1)
+                            e.Graphics.DrawLine(linePen, labelLeft + 1 + horizontalSpace, 1, labelLeft + 1 + horizontalSpace, pctPreview.Height - 1)
+                        End Using
+                        brush.Dispose()
 
 
                         labelLeft = labelLeft + (xHelper + horizontalSpace)
@@ -392,8 +405,11 @@ Partial Public Class frmSetupPaper
 
                     e.Graphics.FillRectangle(brush, left + 3, CInt(labelTop - yHelper / 6), xHelper - 1, Math.Max(1, CInt(yHelper / 3)))
 
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(62, 180, 173)), 4), left + 3, CInt(labelTop - yHelper / 4), left + 3, CInt(labelTop + yHelper / 4))
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(62, 180, 173)), 4), left + xHelper, CInt(labelTop - yHelper / 4), left + xHelper, CInt(labelTop + yHelper / 4))
+                    Using linePen As New Pen(Color.FromArgb(62, 180, 173), 4)
+                        e.Graphics.DrawLine(linePen, left + 3, CInt(labelTop - yHelper / 4), left + 3, CInt(labelTop + yHelper / 4))
+                        e.Graphics.DrawLine(linePen, left + xHelper, CInt(labelTop - yHelper / 4), left + xHelper, CInt(labelTop + yHelper / 4))
+                    End Using
+                    brush.Dispose()
 
 
                 Case mTypeVariable.TypeHeight
@@ -419,8 +435,11 @@ Partial Public Class frmSetupPaper
 
                     e.Graphics.FillRectangle(brush, CInt(labelLeft - xHelper / 6), top + 3, Math.Max(1, CInt(xHelper / 3)), yHelper - 1)
 
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(62, 180, 173)), 4), CInt(labelLeft - xHelper / 4), top + 3, CInt(labelLeft + xHelper / 4), top + 3)
-                    e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(62, 180, 173)), 4), CInt(labelLeft - xHelper / 4), top + yHelper, CInt(labelLeft + xHelper / 4), top + yHelper)
+                    Using linePen As New Pen(Color.FromArgb(62, 180, 173), 4)
+                        e.Graphics.DrawLine(linePen, CInt(labelLeft - xHelper / 4), top + 3, CInt(labelLeft + xHelper / 4), top + 3)
+                        e.Graphics.DrawLine(linePen, CInt(labelLeft - xHelper / 4), top + yHelper, CInt(labelLeft + xHelper / 4), top + yHelper)
+                    End Using
+                    brush.Dispose()
 
             End Select
 
