@@ -89,7 +89,7 @@ Partial Public Class frmSetupPaper
 				If (10 * (gPaperWidth - marginLeft)) Mod countHorizontal = 0 Then
 					trbLabelWidth.Maximum = 10 * (gPaperWidth - marginLeft) / countHorizontal
 				Else
-					trbLabelWidth.Maximum = 10 * (gPaperWidth - marginLeft) / (countHorizontal - 1)
+					trbLabelWidth.Maximum = Math.Floor(10 * (gPaperWidth - marginLeft) / countHorizontal)
 				End If
 			End If
 
@@ -99,7 +99,7 @@ Partial Public Class frmSetupPaper
 				If (10 * (gPaperHeight - marginTop)) Mod countVertical = 0 Then
 					trbLabelHeight.Maximum = 10 * (gPaperHeight - marginTop) / countVertical
 				Else
-					trbLabelHeight.Maximum = 10 * (gPaperHeight - marginTop) / (countVertical - 1)
+					trbLabelHeight.Maximum = Math.Floor(10 * (gPaperHeight - marginTop) / countVertical)
 				End If
 			End If
 
