@@ -265,7 +265,7 @@ Partial Public Class frmLabelPrint
         Dim objDataAdapter As OleDb.OleDbDataAdapter = Nothing
         Dim dr As DataRow = Nothing
         Dim command As OleDb.OleDbCommand = Nothing
-        Dim lvi_xxx As ListViewItem = Nothing
+        Dim lviMember As ListViewItem = Nothing
         Dim item_index As Integer = -1
 
         Try
@@ -355,9 +355,9 @@ Partial Public Class frmLabelPrint
             End If
 
             '　TopItem の ID を次行選択のために控えておく
-            lvi_xxx = lsvMemberAll.TopItem
-            If (Not lvi_xxx Is Nothing) Then
-                Integer.TryParse(lvi_xxx.SubItems(0).Text, item_index)
+            lviMember = lsvMemberAll.TopItem
+            If (Not lviMember Is Nothing) Then
+                Integer.TryParse(lviMember.SubItems(0).Text, item_index)
             End If
 
             ' The list must be rebuilt before findListViewItem, since items found earlier belong
@@ -365,22 +365,22 @@ Partial Public Class frmLabelPrint
             Call SetData_lsvMemberAll(Nothing)
             Call setupForm()
 
-            lvi_xxx = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
+            lviMember = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
 
             '　画面再表示
             lsvMemberAll.SelectedItems.Clear()
-            lsvMemberAll.SelectItem(lvi_xxx)
+            lsvMemberAll.SelectItem(lviMember)
 
             ' IDs are positive, so 0 means no top item was remembered. The row just above the
             ' remembered one is made the top, when there is one, to restore roughly the same
             ' scroll position.
             If item_index > 0 Then
-                lvi_xxx = findListViewItem(item_index, mTypeLabel.TypeAddress)
-                If Not lvi_xxx Is Nothing Then
-                    If (lvi_xxx.Index > 0) Then
-                        lsvMemberAll.TopItem = lsvMemberAll.Items(lvi_xxx.Index - 1)
+                lviMember = findListViewItem(item_index, mTypeLabel.TypeAddress)
+                If Not lviMember Is Nothing Then
+                    If (lviMember.Index > 0) Then
+                        lsvMemberAll.TopItem = lsvMemberAll.Items(lviMember.Index - 1)
                     Else
-                        lsvMemberAll.TopItem = lvi_xxx
+                        lsvMemberAll.TopItem = lviMember
                     End If
                 End If
             End If
@@ -405,7 +405,7 @@ Partial Public Class frmLabelPrint
         Dim objDataTable As DataTable = Nothing
         Dim objDataAdapter As OleDb.OleDbDataAdapter = Nothing
         Dim command As OleDb.OleDbCommand = Nothing
-        Dim lvi_xxx As ListViewItem = Nothing
+        Dim lviMember As ListViewItem = Nothing
 
         Try
             If (aiAddressInfo Is Nothing) Then
@@ -435,11 +435,11 @@ Partial Public Class frmLabelPrint
             Call SetData_lsvMemberAll(Nothing)
             Call setupForm()
 
-            lvi_xxx = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
+            lviMember = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
 
             '　画面再表示
             lsvMemberAll.SelectedItems.Clear()
-            lsvMemberAll.SelectItem(lvi_xxx)
+            lsvMemberAll.SelectItem(lviMember)
 
             Call selectPerson(False)
             Call updatePreview()
@@ -456,15 +456,15 @@ Partial Public Class frmLabelPrint
     End Sub
 
     Private Sub resetAddressLabelInfo()
-        Dim lvi_xxx As ListViewItem
+        Dim lviMember As ListViewItem
         Dim bReset As Boolean = False
 
         Try
-            lvi_xxx = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
+            lviMember = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
 
             '　画面再表示
             lsvMemberAll.SelectedItems.Clear()
-            lsvMemberAll.SelectItem(lvi_xxx)
+            lsvMemberAll.SelectItem(lviMember)
 
             Call selectPerson(False)
 
@@ -482,7 +482,7 @@ Partial Public Class frmLabelPrint
     End Sub
 
     Private Sub createTempAddressLabelInfo()
-        Dim lvi_xxx As ListViewItem
+        Dim lviMember As ListViewItem
         Dim item_new As Integer
         Dim temp_member_nm As String
         Dim item_values As Dictionary(Of String, Object) = Nothing
@@ -513,9 +513,9 @@ Partial Public Class frmLabelPrint
                 Call SetData_lsvMemberAll(Nothing)
                 If (Not fTempMemberSelected) Then
                     '　画面再表示
-                    lvi_xxx = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
+                    lviMember = findListViewItem(mMemberId, mTypeLabel.TypeAddress)
                     lsvMemberAll.SelectedItems.Clear()
-                    lsvMemberAll.SelectItem(lvi_xxx)
+                    lsvMemberAll.SelectItem(lviMember)
                 End If
                 Call selectPerson(True)
 
