@@ -531,14 +531,14 @@ Partial Public Class frmMember
     'DB restoreルーチン
     Public Sub DB_Restore()
 
-        Dim tmpFancyDBPath As String = Nothing
+        Dim savedDBPath As String = Nothing
         Dim blnResult As Boolean = False
 
         Try
 
             ' The current path is saved before anything else so the Finally can always point back
             ' to it.
-            tmpFancyDBPath = DBManager.strDBPath
+            savedDBPath = DBManager.strDBPath
 
             Dim objLOAD As New OpenFileDialog
 
@@ -585,7 +585,7 @@ Partial Public Class frmMember
                     '*********************************************************************************
                     ' もとに戻す
                     '*********************************************************************************
-                    DBManager.strDBPath = tmpFancyDBPath
+                    DBManager.strDBPath = savedDBPath
 
                     '*********************************************************************************
                     ' 再接続
@@ -602,7 +602,7 @@ Partial Public Class frmMember
                     '*********************************************************************************
                     ' もとに戻す
                     '*********************************************************************************
-                    DBManager.strDBPath = tmpFancyDBPath
+                    DBManager.strDBPath = savedDBPath
 
                     '*********************************************************************************
                     ' コピー実行
@@ -629,7 +629,7 @@ Partial Public Class frmMember
             ' Exit Sub inside the Try still runs this Finally, so a cancelled dialog, a failure
             ' and a success all end here. Each of them reconnects to the path saved before the
             ' dialog opened.
-            DBManager.strDBPath = tmpFancyDBPath
+            DBManager.strDBPath = savedDBPath
             objDBM.DBConnect(DBManager.ConType.Last, Nothing, False)
 
         End Try
