@@ -208,7 +208,7 @@ Public Class frmHelp
     ''　備考：
     ''
     '////////////////////////////////////////////////////////////////////////////////////////////////
-    Private Sub frmMember_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmHelp_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' データ変更フラグ(クリア)
         TextChangeFlg = False
     End Sub

@@ -198,7 +198,7 @@ Partial Public Class frmLabelPrint
 
 #Region " プレビュー "
 
-    Private Sub frmMember_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmLabelPrint_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         TextChangeFlg = False
         fShown = True
 

@@ -23,7 +23,7 @@ Partial Public Class frmSetupPaper
     ''' Tags must be set before the count handler can tell its combo boxes apart, and the flag is
     ''' cleared last so values filled in while loading do not count as edits.
     ''' </summary>
-    Private Sub frmMember_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSetupPaper_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ControlTagSetting()
         ComboBoxTextChangeChack()
         TextChangeFlg = False
