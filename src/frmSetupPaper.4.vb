@@ -62,8 +62,8 @@ Partial Public Class frmSetupPaper
             Dim xHelper As Integer = -1
             Dim yHelper As Integer = -1
 
-            Dim subtrackBottom As Integer = -1
-            Dim subtractRight As Integer = -1
+            Dim overlapRight As Integer = -1
+            Dim overlapBottom As Integer = -1
 
             Dim labelWidthU As Integer = -1
             Dim labelLengthU As Integer = -1
@@ -227,29 +227,29 @@ Partial Public Class frmSetupPaper
 
                     yHelper = labelLengthU
 
-                    subtrackBottom = 0
+                    overlapRight = 0
                     ' With no gap, the outline is made one pixel wider so it lands on the next
                     ' label's first column and neighbours share a single line instead of doubling
                     ' it.
                     If (horizontalSpace <= 0) Then
 
-                        subtrackBottom = 1
+                        overlapRight = 1
                     End If
 
-                    subtractRight = 0
+                    overlapBottom = 0
 
                     If (verticalSpace <= 0) Then
 
-                        subtractRight = 1
+                        overlapBottom = 1
 
                     End If
 
-                    e.Graphics.DrawRectangle(Pens.Black, labelLeft, labelTop, xHelper + subtrackBottom - 1, yHelper + subtractRight - 1)
+                    e.Graphics.DrawRectangle(Pens.Black, labelLeft, labelTop, xHelper + overlapRight - 1, yHelper + overlapBottom - 1)
                     ' After both loops, labelRight and labelBottom hold the edges of the last
                     ' label drawn. The margin highlights below use them as the start of the right
                     ' and bottom bands.
-                    labelRight = labelLeft + xHelper + subtrackBottom - 0
-                    labelBottom = labelTop + yHelper + subtractRight - 0
+                    labelRight = labelLeft + xHelper + overlapRight - 0
+                    labelBottom = labelTop + yHelper + overlapBottom - 0
 
                     labelTop = labelTop + (yHelper + verticalSpace)
 
