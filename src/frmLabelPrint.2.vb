@@ -492,7 +492,7 @@ Partial Public Class frmLabelPrint
     ''' プレビューを表示する
     ''' </summary>
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
-        Dim l_ym As List(Of AddressLabelControl.AddressInfo)
+        Dim l_addresses As List(Of AddressLabelControl.AddressInfo)
         Dim l_frmPreview As frmPreview
         Dim l_intEntryMax As Integer
         Dim lngCnt As Integer
@@ -508,7 +508,7 @@ Partial Public Class frmLabelPrint
         l_intEntryMax = getMaxItemEntry()
 
         'データの生成
-        l_ym = New List(Of AddressLabelControl.AddressInfo)
+        l_addresses = New List(Of AddressLabelControl.AddressInfo)
         For lngCnt = 0 To targetMemberInfo.Count - 1
             '上限を超える数のデータは追加しない。
             If lngCnt > 0 AndAlso lngCnt Mod LabelCountInPage = 0 Then
@@ -516,12 +516,12 @@ Partial Public Class frmLabelPrint
                     Exit For
                 End If
             End If
-            l_ym.Add(getAddressInfo(findTargetData(targetMemberInfo(lngCnt)), targetMemberInfo(lngCnt).Type))
+            l_addresses.Add(getAddressInfo(findTargetData(targetMemberInfo(lngCnt)), targetMemberInfo(lngCnt).Type))
         Next lngCnt
 
         'プレビューフォームを表示する
         l_frmPreview = New frmPreview
-        l_frmPreview.Addresses = l_ym
+        l_frmPreview.Addresses = l_addresses
         l_frmPreview.gFontName = mstrFontName
         l_frmPreview.gFontSize = msingleFontSize
         ' A font size of zero or less means none was chosen, so the preview gets the default size
