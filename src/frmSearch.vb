@@ -12,7 +12,8 @@ Partial Public Class frmSearch
 
     ''' <summary>
     ''' Builds one row per configured condition, row i at y = 32 + 23 * i, and fills each
-    ''' condition's Controls list with every control it creates. For row 3 that gives y = 101.
+    ''' condition's Controls list with every control it creates, a radio row's panel aside. For row 3
+    ''' that gives y = 101.
     ''' Defaults gets the initial state so it can be restored later: a control, a value or a
     ''' selected index, depending on the condition type.
     ''' </summary>
@@ -48,14 +49,21 @@ Partial Public Class frmSearch
                 '-------------------------------------------------------------------------------
                 Select Case cond.gType
                     Case CONDITION_TYPE.RadioButton
+                        ' Each row's buttons sit in a panel of their own, so that each row is a
+                        ' group of its own and checking one row leaves the other rows as they are.
+                        Dim radGroup As New Panel
+                        radGroup.Location = New Point(DATA_LEFT_POS, DATA_TOP_POS + DATA_HEIGHT * i)
+                        radGroup.AutoSize = True
+                        radGroup.AutoSizeMode = AutoSizeMode.GrowAndShrink
+                        pnlSearch.Controls.Add(radGroup)
                         Dim rad As New RadioButton
                         rad.TabStop = True
                         rad.Text = "すべて"
                         rad.Checked = True
                         cond.Defaults.Add(rad)
-                        rad.Location = New Point(DATA_LEFT_POS, DATA_TOP_POS + DATA_HEIGHT * i)
+                        rad.Location = New Point(0, 0)
                         rad.AutoSize = True
-                        pnlSearch.Controls.Add(rad)
+                        radGroup.Controls.Add(rad)
                         cond.Controls.Add(rad)
                         ' ctrlWidth is the running x offset inside the row. Each further button
                         ' starts where the previous one ended, plus a 5 px gap.
@@ -75,9 +83,9 @@ Partial Public Class frmSearch
                                     rad2.Tag = dt.Rows(j)(0)
                                     rad2.Text = dt.Rows(j)(1)
                                     rad2.Checked = False
-                                    rad2.Location = New Point(DATA_LEFT_POS + ctrlWidth, DATA_TOP_POS + DATA_HEIGHT * i)
+                                    rad2.Location = New Point(ctrlWidth, 0)
                                     rad2.AutoSize = True
-                                    pnlSearch.Controls.Add(rad2)
+                                    radGroup.Controls.Add(rad2)
                                     cond.Controls.Add(rad2)
 
                                     If cond.gDefaultValues IsNot Nothing AndAlso cond.gDefaultValues.Count >= 1 Then
@@ -106,9 +114,9 @@ Partial Public Class frmSearch
                                     rad2.Tag = cond.gListValues(j)
                                     rad2.Text = cond.gListNames(j)
                                     rad2.Checked = False
-                                    rad2.Location = New Point(DATA_LEFT_POS + ctrlWidth, DATA_TOP_POS + DATA_HEIGHT * i)
+                                    rad2.Location = New Point(ctrlWidth, 0)
                                     rad2.AutoSize = True
-                                    pnlSearch.Controls.Add(rad2)
+                                    radGroup.Controls.Add(rad2)
                                     cond.Controls.Add(rad2)
 
                                     If cond.gDefaultValues IsNot Nothing AndAlso cond.gDefaultValues.Count >= 1 Then
