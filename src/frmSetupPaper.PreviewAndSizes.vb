@@ -509,7 +509,8 @@ Partial Public Class frmSetupPaper
                 src.Text = defaultText
             ElseIf Not Double.TryParse(src.Text, value) Then
                 src.Text = defaultText
-            ElseIf value <= 0 Then
+            ElseIf value < 0 OrElse (value = 0 AndAlso defaultText <> "0") Then
+                ' A zero margin is kept as typed ("0."), so that a fraction below 1 can follow.
                 src.Text = defaultText
             End If
 

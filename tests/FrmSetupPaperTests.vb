@@ -115,6 +115,11 @@ Public Class FrmSetupPaperTests
         paper.txtLeftMargin.Text = "1.2.3"
         Assert.Equal("1", paper.txtLabelWidth.Text)
         Assert.Equal("0", paper.txtLeftMargin.Text)
+        ' A margin below 1 typed key by key passes through "0" and "0.", which stay.
+        paper.txtLeftMargin.Text = "0"
+        paper.txtLeftMargin.Text &= "."
+        paper.txtLeftMargin.Text &= "5"
+        Assert.Equal("0.5", paper.txtLeftMargin.Text)
     End Sub
 
     <Fact>
